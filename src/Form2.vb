@@ -40,9 +40,9 @@ Public Class Form2
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
 
-        ' Form1 appends file names to both folders, so each must end in a separator.
-        If TextBox1.Text.EndsWith("\") = False Then TextBox1.Text = TextBox1.Text & "\"
-        If TextBox2.Text.EndsWith("\") = False Then TextBox2.Text = TextBox2.Text & "\"
+        ' Form1 appends file names to both folders, so each must end in a separator ("/" under Mono).
+        If TextBox1.Text.EndsWith("\") = False And TextBox1.Text.EndsWith("/") = False Then TextBox1.Text = TextBox1.Text & "\"
+        If TextBox2.Text.EndsWith("\") = False And TextBox2.Text.EndsWith("/") = False Then TextBox2.Text = TextBox2.Text & "\"
 
         ' Form1_Load reads these six lines by their order.
         Dim fs As New FileStream("options.dat", FileMode.Create)
