@@ -56,9 +56,10 @@ Module Program
 
     Sub Encode(ByVal xmlPath As String, ByVal dat As String)
         Dim xml As String = File.ReadAllText(xmlPath)
-        If File.Exists(dat) Then File.Delete(dat)
-        Using archive As ZipArchive = ZipFile.Open(dat, ZipArchiveMode.Create)
-            Using writer As New StreamWriter(archive.CreateEntry(Path.GetFileName(xmlPath)).Open())
+        Dim written As String = Path.GetFullPath(dat) & ".tmp"
+        If File.Exists(written) Then File.Delete(written)
+        Using archive As ZipArchive = ZipFile.Open(written, ZipArchiveMode.Create)
+            Using writer As New StreamWriter(archive.CreateEntry("object.xml").Open())
                 writer.Write(xml)
             End Using
             Dim n As Integer = 0
@@ -67,6 +68,13 @@ Module Program
                 n += 1
             Next
         End Using
+        ' Under Mono, File.Exists, Move and Delete take a relative "C:\name" as a plain file name in
+        ' the working folder, while streams and copies map it into the folder "C:". The .dat is
+        ' moved whole to the name as given, and so is the input, so that the caller's File.Move
+        ' and File.Delete find both. On Windows both names are the same file.
+        If File.Exists(dat) Then File.Delete(dat)
+        File.Move(written, dat)
+        If Path.GetFullPath(xmlPath) <> xmlPath Then File.Move(Path.GetFullPath(xmlPath), xmlPath)
     End Sub
 
 End Module

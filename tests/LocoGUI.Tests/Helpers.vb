@@ -126,6 +126,16 @@ Public MustInherit Class Setup
         target.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public, Nothing, {e.GetType()}, Nothing).Invoke(target, {e})
     End Sub
 
+    ''' <summary>Presses a button of the window, on the tab that shows it, as a person does.</summary>
+    Protected Shared Sub Click(b As Button)
+        Dim c As Control = b
+        Do While c IsNot Nothing
+            If TypeOf c Is TabPage Then CType(c.Parent, TabControl).SelectedTab = CType(c, TabPage)
+            c = c.Parent
+        Loop
+        b.PerformClick()
+    End Sub
+
     ''' <summary>Chooses a row of a list as a click on it does.</summary>
     Protected Shared Sub Choose(list As ListView, index As Integer, Optional byKey As Boolean = False)
         list.SelectedItems.Clear()

@@ -1,0 +1,197 @@
+Imports LocoGUI
+
+''' <summary>The decode and encode commands, through the converter stand-in.</summary>
+Public Class ConverterTests
+    Inherits Setup
+
+    ''' <summary>Two vehicles and one object of another class in objs/, as .dat files.</summary>
+    Private Sub ThreeObjects()
+        Dat("loco1", "Alpha")
+        Dat("loco2", "Beta")
+        Dat("house", "Gamma", "0x80")
+    End Sub
+
+    Private Function Decode() As Form1
+        ThreeObjects()
+        Dim f As Form1 = Start()
+        f.AlleDekodierenToolStripMenuItem.PerformClick()
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub DecodeAllListsTheVehicles()
+        Dim f As Form1 = Decode()
+        Assert.Equal({"Alpha", "Beta"}, Names(f.ListView2))
+        Dim alpha As ListViewItem = f.ListView2.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "Alpha")
+        Assert.Equal("loco1.xml", alpha.SubItems(1).Text)
+        Assert.Equal(Exe & "\Decoded\", alpha.SubItems(2).Text)
+        ' The other object is converted, but not listed.
+        Assert.True(File.Exists(Decoded & "house.xml"))
+        Assert.Equal(8, Directory.GetFiles(Decoded & "house").Length)
+        Assert.Contains("All objects decoded", f.ListView4.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+    End Sub
+
+    <Fact>
+    Public Sub DecodeGivesBackTheSameXmlAndSprites()
+        Dim xml As String = Vehicle(Work, "same", "Same")
+        LocoTool(xml)
+        File.Move(Work & "/same.dat", Decoded & "same.dat")
+        LocoTool(Decoded & "same.dat")
+        Dim before As String() = File.ReadAllLines(xml)
+        Dim after As String() = File.ReadAllLines(Decoded & "same.xml")
+        Assert.Equal(before.Where(Function(l) Not l.StartsWith("<pngfile>")), after.Where(Function(l) Not l.StartsWith("<pngfile>")))
+        Assert.Equal("<pngfile>" & Decoded.Replace("\", "\\") & "same\\003.png</pngfile>", after.Where(Function(l) l.StartsWith("<pngfile>"))(3))
+        Assert.Equal(File.ReadAllBytes(Work & "/same/003.png"), File.ReadAllBytes(Decoded & "same/003.png"))
+    End Sub
+
+    <Fact>
+    Public Sub CancelStopsDecodeAllBeforeTheNextFile()
+        ThreeObjects()
+        Dim f As Form1 = Start()
+        Dim t As New Timer With {.Interval = 1}
+        AddHandler t.Tick, Sub()
+                               t.Stop()
+                               f.ToolStripSplitButton1.PerformButtonClick()
+                           End Sub
+        t.Start()
+        f.AlleDekodierenToolStripMenuItem.PerformClick()
+        Assert.Single(Directory.GetFiles(Decoded, "*.xml"))
+    End Sub
+
+    <Fact>
+    Public Sub ReadXmlOnlyRebuildsTheListFromDecoded()
+        Dim f As Form1 = Decode()
+        f.ListView2.Items.Clear()
+        f.LocoTool.Text = "/no/converter/"
+        File.Move(Decoded & "loco2.xml", Decoded & "loco2.old")
+        f.NurXMLLesenToolStripMenuItem.PerformClick()
+        Assert.Equal({"Alpha"}, Names(f.ListView2))
+    End Sub
+
+    <Fact>
+    Public Sub ReadSingleXmlAppendsTheChosenFile()
+        Dim f As Form1 = Start()
+        Vehicle(Decoded, "one", "One")
+        Vehicle(Decoded, "two", "Two")
+
+        f.ofd.FileName = ""
+        Answer(Close)
+        f.EinzelneXMLLesenToolStripMenuItem.PerformClick()
+        Assert.Empty(f.ListView2.Items)
+
+        For Each name As String In {"one", "two"}
+            f.ofd.FileName = Decoded & name & ".xml"
+            Answer(Close)
+            f.EinzelneXMLLesenToolStripMenuItem.PerformClick()
+        Next
+        Assert.Equal({"One", "Two"}, Names(f.ListView2))
+        Assert.Equal("two.xml", f.ListView2.Items(1).SubItems(1).Text)
+    End Sub
+
+    <Fact>
+    Public Sub DecodeFromAnotherPlaceListsThatFoldersVehicles()
+        Dim f As Form1 = Decode()
+        Dim other As String = Path.Combine(Work, "other")
+        Directory.CreateDirectory(other)
+        File.Move(Objs & "loco2.dat", other & "/loco2.dat")
+        File.Delete(Decoded & "loco2.xml")
+
+        ' No folder chosen leaves the list as it was.
+        Answer(Close)
+        f.VonExtraOrtDekodierenToolStripMenuItem.PerformClick()
+        Assert.Equal({"Alpha", "Beta"}, Names(f.ListView2))
+
+        f.fod.SelectedPath = other
+        Answer(Close)
+        f.VonExtraOrtDekodierenToolStripMenuItem.PerformClick()
+        Assert.Equal({"Beta"}, Names(f.ListView2))
+        Assert.True(File.Exists(Decoded & "loco2.xml"))
+    End Sub
+
+    ''' <summary>The values of a .dat, decoded by the stand-in in a folder of its own.</summary>
+    Private Function Decoded_(dat As String) As String()
+        Dim check As String = Path.Combine(Work, "check")
+        Directory.CreateDirectory(check)
+        File.Copy(dat, check & "/x.dat", True)
+        LocoTool(check & "/x.dat")
+        Return File.ReadAllLines(check & "/x.xml").Where(Function(l) Not l.StartsWith("<pngfile>")).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub EncodeAllWritesEachListedObjectIntoTheObjectFolder()
+        Dim f As Form1 = Decode()
+        File.Delete(Objs & "loco1.dat")
+        File.WriteAllText(Objs & "loco2.dat", "old")
+        f.AlleKodierenToolStripMenuItem.PerformClick()
+        For Each name As String In {"loco1", "loco2"}
+            Assert.Equal(File.ReadAllLines(Decoded & name & ".xml").Where(Function(l) Not l.StartsWith("<pngfile>")), Decoded_(Objs & name & ".dat"))
+        Next
+        Assert.Empty(Directory.GetFiles(Path.Combine(Work, "C:")))
+    End Sub
+
+    <Fact>
+    Public Sub EncodeTheFocusedObjectFromMenuAndBothContextMenus()
+        Dim f As Form1 = Decode()
+        File.Delete(Objs & "loco1.dat")
+        File.Delete(Objs & "loco2.dat")
+        Dim alpha As Integer = Array.IndexOf(f.ListView2.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray(), "Alpha")
+        f.ListView2.Items(alpha).Focused = True
+        f.XMLKodierenToolStripMenuItem.PerformClick()
+        Assert.True(File.Exists(Objs & "loco1.dat"))
+        Assert.False(File.Exists(Objs & "loco2.dat"))
+        Assert.Equal("Object encoded", f.ListView4.Items(f.ListView4.Items.Count - 1).Text)
+
+        File.Delete(Objs & "loco1.dat")
+        f.KodierenToolStripMenuItem.PerformClick()
+        Assert.True(File.Exists(Objs & "loco1.dat"))
+
+        f.TextBox1.Text = "alp"
+        Click(f.Button3)
+        File.Delete(Objs & "loco1.dat")
+        File.WriteAllText(Decoded & "loco1.xml", File.ReadAllText(Decoded & "loco1.xml").Replace(">500<", ">501<"))
+        f.ListView3.Items(0).Focused = True
+        f.KodierenToolStripMenuItem1.PerformClick()
+        Assert.Equal(Decoded_(Objs & "loco1.dat"), File.ReadAllLines(Decoded & "loco1.xml").Where(Function(l) Not l.StartsWith("<pngfile>")))
+
+        ' A missing XML is logged as a failure.
+        File.Delete(Decoded & "loco1.xml")
+        f.XMLKodierenToolStripMenuItem.PerformClick()
+        Assert.Equal("Error: the object could not be encoded", f.ListView4.Items(f.ListView4.Items.Count - 1).Text)
+    End Sub
+
+    <Fact>
+    Public Sub EncodeToAnotherPlaceWritesIntoTheChosenFolder()
+        Dim f As Form1 = Decode()
+        Dim other As String = Path.Combine(Work, "other")
+        Directory.CreateDirectory(other)
+        f.fod.SelectedPath = other
+        Answer(Close)
+        f.AnExtraOrtKodierenToolStripMenuItem.PerformClick()
+        Assert.Equal({"loco1.dat", "loco2.dat"}, Directory.GetFiles(other).Select(Function(p) Path.GetFileName(p)).OrderBy(Function(s) s))
+
+        For Each p As String In Directory.GetFiles(other)
+            File.Delete(p)
+        Next
+        f.ListView2.Items(0).Focused = True
+        Answer(Close)
+        f.KodiereAnExtraOrtToolStripMenuItem.PerformClick()
+        Assert.Equal({f.ListView2.Items(0).SubItems(1).Text.Replace(".xml", ".dat")}, Directory.GetFiles(other).Select(Function(p) Path.GetFileName(p)))
+
+        f.TextBox1.Text = "beta"
+        Click(f.Button3)
+        f.ListView3.Items(0).Focused = True
+        File.Delete(other & "/loco2.dat")
+        Answer(Close)
+        f.AnExtraOrtKodierenToolStripMenuItem1.PerformClick()
+        Assert.True(File.Exists(other & "/loco2.dat"))
+    End Sub
+
+    <Fact>
+    Public Sub StartReadsDecodedWhenTheFifthLineIsOne()
+        Vehicle(Decoded, "loco1", "Alpha")
+        Vehicle(Decoded, "house", "Gamma", "0x80")
+        Dim f As Form1 = Start("1")
+        Assert.Equal({"Alpha"}, Names(f.ListView2))
+    End Sub
+
+End Class
