@@ -60,7 +60,7 @@ Public MustInherit Class Setup
         Dim lines As New List(Of String) From {
             "<?xml version=""1.0"" encoding=""utf-8""?>",
             "<object class=""" & klass & """ subclass=""0x118280"" name=""12345670""><chunk compression=""1"">",
-            "<description num=""0"" language=""0"">" & name & "</description>",
+            "<description num=""0"" language=""0"">" & name & " (0)</description>",
             "<description num=""0"" language=""1"">" & name & " DE</description>",
             "<description num=""0"" language=""3"">" & name & "</description>",
             "<cargo num=""0"" capacity=""40"">",
@@ -151,7 +151,7 @@ Public MustInherit Class Setup
     ''' <summary>
     ''' Answers the modal dialogs that open next, one answer each in order, as a person would.
     ''' </summary>
-    Protected Shared Sub Answer(ParamArray answers As Action(Of Form)())
+    Protected Shared Function Answer(ParamArray answers As Action(Of Form)()) As Timer
         Dim queue As New Queue(Of Action(Of Form))(answers)
         Dim done As New HashSet(Of Form)
         Dim t As New Timer With {.Interval = 50}
@@ -163,7 +163,22 @@ Public MustInherit Class Setup
                                If queue.Count = 0 Then t.Dispose()
                            End Sub
         t.Start()
-    End Sub
+        Return t
+    End Function
+
+    ''' <summary>
+    ''' Runs a command that must open no dialog: a dialog that opens anyway is closed and counted.
+    ''' </summary>
+    Protected Shared Function Dialogs(command As Action) As Integer
+        Dim opened As Integer = 0
+        Dim t As Timer = Answer(Sub(f)
+                                    opened += 1
+                                    f.Close()
+                                End Sub)
+        command()
+        t.Dispose()
+        Return opened
+    End Function
 
     ''' <summary>An answer that presses the dialog's button with this caption.</summary>
     Protected Shared Function Press(caption As String, Optional text As String = Nothing) As Action(Of Form)
