@@ -64,7 +64,7 @@ Public Class StartTests
                    a.Button1.PerformClick()
                End Sub)
         f.ÜberToolStripMenuItem.PerformClick()
-        Assert.Equal({"About", "Version", Application.ProductVersion}, seen)
+        Assert.Equal({"About", "Version", GetType(Form1).Assembly.GetCustomAttributes(GetType(Reflection.AssemblyInformationalVersionAttribute), False).Cast(Of Reflection.AssemblyInformationalVersionAttribute).Single().InformationalVersion}, seen)
     End Sub
 
     <Fact>
