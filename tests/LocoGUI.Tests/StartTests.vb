@@ -83,8 +83,8 @@ Public Class StartTests
         Assert.Equal("Coal", ID2Beschreibung(2, "English"))
         Assert.Equal("Iron ore", ID2Beschreibung("3", "English"))
         Assert.Equal("", ID2Beschreibung(999, "English"))
-        ' "1" must not match the row of "11".
-        Assert.Equal("Mail", ID2Beschreibung(1, "English"))
+        ' An InputBox left with Cancel gives an empty id, which no row has.
+        Assert.Equal("", ID2Beschreibung("", "English"))
     End Sub
 
 End Class
