@@ -28,14 +28,11 @@ Public Class Form2
 
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        fbd.SelectedPath = TextBox1.Text
-        If fbd.ShowDialog() = DialogResult.OK Then TextBox1.Text = fbd.SelectedPath & "\"
-    End Sub
-
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        fbd.SelectedPath = TextBox2.Text
-        If fbd.ShowDialog() = DialogResult.OK Then TextBox2.Text = fbd.SelectedPath & "\"
+    ' Button1 browses for the folder of TextBox1, Button2 for that of TextBox2.
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click, Button2.Click
+        Dim Ordner As TextBox = IIf(sender Is Button1, TextBox1, TextBox2)
+        fbd.SelectedPath = Ordner.Text
+        If fbd.ShowDialog() = DialogResult.OK Then Ordner.Text = fbd.SelectedPath & "\"
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click

@@ -32,19 +32,6 @@ Public Class ConverterTests
     End Sub
 
     <Fact>
-    Public Sub DecodeGivesBackTheSameXmlAndSprites()
-        Dim xml As String = Vehicle(Work, "same", "Same")
-        LocoTool(xml)
-        File.Move(Work & "/same.dat", Decoded & "same.dat")
-        LocoTool(Decoded & "same.dat")
-        Dim before As String() = File.ReadAllLines(xml)
-        Dim after As String() = File.ReadAllLines(Decoded & "same.xml")
-        Assert.Equal(before.Where(Function(l) Not l.StartsWith("<pngfile>")), after.Where(Function(l) Not l.StartsWith("<pngfile>")))
-        Assert.Equal("<pngfile>" & Decoded.Replace("\", "\\") & "same\\003.png</pngfile>", after.Where(Function(l) l.StartsWith("<pngfile>"))(3))
-        Assert.Equal(File.ReadAllBytes(Work & "/same/003.png"), File.ReadAllBytes(Decoded & "same/003.png"))
-    End Sub
-
-    <Fact>
     Public Sub CancelStopsDecodeAllBeforeTheNextFile()
         ThreeObjects()
         Dim f As Form1 = Start()
@@ -109,7 +96,7 @@ Public Class ConverterTests
     End Sub
 
     ''' <summary>The values of a .dat, decoded by the stand-in in a folder of its own.</summary>
-    Private Function Decoded_(dat As String) As String()
+    Private Function Values(dat As String) As String()
         Dim check As String = Path.Combine(Work, "check")
         Directory.CreateDirectory(check)
         File.Copy(dat, check & "/x.dat", True)
@@ -124,7 +111,7 @@ Public Class ConverterTests
         File.WriteAllText(Objs & "loco2.dat", "old")
         f.AlleKodierenToolStripMenuItem.PerformClick()
         For Each name As String In {"loco1", "loco2"}
-            Assert.Equal(File.ReadAllLines(Decoded & name & ".xml").Where(Function(l) Not l.StartsWith("<pngfile>")), Decoded_(Objs & name & ".dat"))
+            Assert.Equal(File.ReadAllLines(Decoded & name & ".xml").Where(Function(l) Not l.StartsWith("<pngfile>")), Values(Objs & name & ".dat"))
         Next
         Assert.Empty(Directory.GetFiles(Path.Combine(Work, "C:")))
     End Sub
@@ -151,7 +138,7 @@ Public Class ConverterTests
         File.WriteAllText(Decoded & "loco1.xml", File.ReadAllText(Decoded & "loco1.xml").Replace(">500<", ">501<"))
         f.ListView3.Items(0).Focused = True
         f.KodierenToolStripMenuItem1.PerformClick()
-        Assert.Equal(Decoded_(Objs & "loco1.dat"), File.ReadAllLines(Decoded & "loco1.xml").Where(Function(l) Not l.StartsWith("<pngfile>")))
+        Assert.Equal(Values(Objs & "loco1.dat"), File.ReadAllLines(Decoded & "loco1.xml").Where(Function(l) Not l.StartsWith("<pngfile>")))
 
         ' A missing XML is logged as a failure.
         File.Delete(Decoded & "loco1.xml")

@@ -54,7 +54,7 @@ Public MustInherit Class Setup
     ''' <summary>
     ''' A vehicle XML in the layout Form1 reads and rewrites, with a sprite folder of PNGs beside it.
     ''' </summary>
-    Protected Shared Function Vehicle(folder As String, file As String, name As String, Optional klass As String = "0x97", Optional sprites As Integer = 8) As String
+    Protected Shared Function Vehicle(folder As String, file As String, name As String, Optional klass As String = "0x97") As String
         Dim basis As String = Path.Combine(folder, file)
         Directory.CreateDirectory(basis)
         Dim lines As New List(Of String) From {
@@ -90,7 +90,7 @@ Public MustInherit Class Setup
             "<bit name=""bit_1"">1</bit>",
             "<bit name=""rackrail"">0</bit>",
             "<bit name=""cancouple"">1</bit>"}
-        For i As Integer = 0 To sprites - 1
+        For i As Integer = 0 To 7
             Dim png As String = Path.Combine(basis, i.ToString("000") & ".png")
             Using b As New Bitmap(2, 2)
                 b.SetPixel(0, 0, Color.FromArgb(i, 0, 0))
@@ -149,18 +149,15 @@ Public MustInherit Class Setup
     End Sub
 
     ''' <summary>
-    ''' Answers the modal dialogs that open next, one answer each in order, as a person would.
+    ''' Answers the modal dialog that opens next, as a person would.
     ''' </summary>
-    Protected Shared Function Answer(ParamArray answers As Action(Of Form)()) As Timer
-        Dim queue As New Queue(Of Action(Of Form))(answers)
-        Dim done As New HashSet(Of Form)
+    Protected Shared Function Answer(reply As Action(Of Form)) As Timer
         Dim t As New Timer With {.Interval = 50}
         AddHandler t.Tick, Sub()
-                               Dim f As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Modal AndAlso Not done.Contains(x))
+                               Dim f As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Modal)
                                If f Is Nothing Then Exit Sub
-                               done.Add(f)
-                               queue.Dequeue()(f)
-                               If queue.Count = 0 Then t.Dispose()
+                               t.Dispose()
+                               reply(f)
                            End Sub
         t.Start()
         Return t
