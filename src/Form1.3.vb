@@ -94,7 +94,7 @@ Partial Public Class Form1
         Dim sw As StreamReader = New StreamReader(fs)
 
         Dim s As String
-        Do While sw.Peek <> -1
+        Do While sw IsNot Nothing AndAlso sw.Peek <> -1
             s = sw.ReadLine
             ' Each line is a key padded to three characters, one separator character, then the
             ' text from column 5. For example, "7   Extra" gives key "7  " and text "Extra".

@@ -11,9 +11,11 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub ListView2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListView2.Click
 
-        ' Any statement that throws is skipped and the next one runs. A missing focused item, an
-        ' unreadable file or non-numeric text therefore never stops the handler.
+        ' Any statement that throws is skipped and the next one runs. An unreadable file or
+        ' non-numeric text therefore never stops the handler. With no focused item no reader is
+        ' made, and the read loop below would retry its failing condition forever.
         On Error Resume Next
+        If ListView2.FocusedItem Is Nothing Then Exit Sub
         Dim Dateipfad, Grafikpfad As String
         Dim Dateiname As String
         Dim reader As System.Xml.XmlReader
@@ -225,7 +227,7 @@ Partial Public Class Form1
         ' keep. A file is listed only when the two are equal, so the step below sets the stride.
         ListView5.Items.Clear()
         Enumerator = IML.GetEnumerator
-        Do While Enumerator.MoveNext
+        Do While Enumerator IsNot Nothing AndAlso Enumerator.MoveNext
             D = Enumerator.Current
             If capacity = DateinameGrafik Then
 
@@ -289,6 +291,7 @@ Springe:    capacity = capacity + 1
 
         ' Any statement that throws is skipped and the next one runs.
         On Error Resume Next
+        If ListView2.FocusedItem Is Nothing Then Exit Sub
         Dim Dateipfad, Grafikpfad As String
         Dim Dateiname As String
         Dim reader As System.Xml.XmlReader
@@ -488,7 +491,7 @@ Springe:    capacity = capacity + 1
 
         ListView5.Items.Clear()
         Enumerator = IML.GetEnumerator
-        Do While Enumerator.MoveNext
+        Do While Enumerator IsNot Nothing AndAlso Enumerator.MoveNext
             D = Enumerator.Current
             ' A file is listed only when the running file count equals the next index to keep. The
             ' strides are 1, 2, 3 or 4, as in the click handler.

@@ -3,9 +3,11 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     Private Sub ListView3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListView3.Click
-        ' Any failure, such as no focused item, an unreadable file or a missing image folder,
-        ' skips only that statement. Controls not reached keep the values of the previous vehicle.
+        ' Any failure, such as an unreadable file or a missing image folder, skips only that
+        ' statement. Controls not reached keep the values of the previous vehicle. With no focused
+        ' item no reader is made, and the read loop would retry its failing condition forever.
         On Error Resume Next
+        If ListView3.FocusedItem Is Nothing Then Exit Sub
         Dim Waggontype, Ladungsart, CargoCapacity As String
         Dim loadtyp As Integer
         ' Column 2 holds the folder with a trailing backslash and column 1 holds the file name, as
@@ -225,6 +227,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub ListView3_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ListView3.KeyUp
         On Error Resume Next
+        If ListView3.FocusedItem Is Nothing Then Exit Sub
         Dim Waggontype, Ladungsart, CargoCapacity As String
         Dim loadtyp As Integer
         Dim objDat As String = ListView3.FocusedItem.SubItems(2).Text & ListView3.FocusedItem.SubItems(1).Text

@@ -28,6 +28,18 @@ Public Class EditTests
     <Fact>
     Public Sub ChoosingAVehicleShowsItsValues()
         Dim f As Form1 = Two()
+        ' A key in the list before any row has the focus reads nothing.
+        Dim logged As Integer = f.ListView4.Items.Count
+        Raise(f.ListView2, "OnKeyUp", New KeyEventArgs(Keys.Enter))
+        Assert.Equal(logged, f.ListView4.Items.Count)
+        ' A row whose files are gone shows no sprites.
+        File.Move(Decoded & "loco2.xml", Decoded & "gone.xml")
+        Directory.Move(Decoded & "loco2", Decoded & "gone")
+        Choose(f.ListView2, Row(f.ListView2, "Beta"))
+        Assert.Empty(f.ListView5.Items)
+        File.Move(Decoded & "gone.xml", Decoded & "loco2.xml")
+        Directory.Move(Decoded & "gone", Decoded & "loco2")
+
         Choose(f.ListView2, Row(f.ListView2, "Alpha"))
         Assert.Equal("Alpha (0)", f.ID.Text)
         Assert.Equal({"500", "60", "80", "1900", "1950", "70", "3", "120", "4", "90", "20", "0", "1"},
@@ -100,6 +112,10 @@ Public Class EditTests
         f.TextBox1.Text = "ALP"
         Click(f.Button3)
         Assert.Equal({"Alpha"}, Names(f.ListView3))
+        ' A key in the results before any row has the focus reads nothing.
+        Dim logged As Integer = f.ListView4.Items.Count
+        Raise(f.ListView3, "OnKeyUp", New KeyEventArgs(Keys.Enter))
+        Assert.Equal(logged, f.ListView4.Items.Count)
 
         f.TextBox1.Text = "et"
         Raise(f.TextBox1, "OnKeyDown", New KeyEventArgs(Keys.Enter))

@@ -16,6 +16,10 @@ Public Class StartTests
         Assert.Equal("Settings", f.EinstellungenToolStripMenuItem.Text)
         Assert.Equal("Save", f.Button1.Text)
         Assert.Equal("0", f.LID.Text)
+
+        ' Without the language line the start ends, in the designer's captions.
+        File.WriteAllLines("options.dat", {Exe & "/", Objs})
+        Assert.Equal({"one", "two"}, Names(Show(New Form1).ListView1))
     End Sub
 
     <Fact>
