@@ -458,19 +458,19 @@ fehler:
             Filename7 = ObjData.Text & Filename2 & ".dat"
             Filename3 = ObjData.Text & Filename2
 
-            ' The converter runs on a copy at the root of C:. The .dat it writes there is moved
-            ' into ObjData, replacing any existing one, and the temporary XML is removed
-            ' afterwards.
-            If File.Exists("C:\" & Filename2 & ".xml") Then File.Delete("C:\" & Filename2 & ".xml")
-            File.Copy(Filename1, "C:\" & Filename2 & ".xml")
+            ' The converter runs on a copy in the temporary folder. The .dat it writes there is
+            ' moved into ObjData, replacing the existing one only once it is written, and the
+            ' temporary XML is removed afterwards.
+            If File.Exists(Path.GetTempPath() & Filename2 & ".xml") Then File.Delete(Path.GetTempPath() & Filename2 & ".xml")
+            File.Copy(Filename1, Path.GetTempPath() & Filename2 & ".xml")
 
-            Shell(LocoTool.Text & "locotool.exe C:\" & Filename2 & ".xml", AppWinStyle.NormalFocus, True)
+            Shell(LocoTool.Text & "locotool.exe """ & Path.GetTempPath() & Filename2 & ".xml""", AppWinStyle.NormalFocus, True)
 
 
-            If File.Exists(Filename7) Then File.Delete(Filename7)
-            File.Move("C:\" & Filename2 & ".dat", Filename7)
+            If File.Exists(Path.GetTempPath() & Filename2 & ".dat") Then File.Delete(Filename7)
+            File.Move(Path.GetTempPath() & Filename2 & ".dat", Filename7)
 
-            File.Delete("C:\" & Filename2 & ".xml")
+            File.Delete(Path.GetTempPath() & Filename2 & ".xml")
 
             pb.Value += 1
             Kode.Text = pb.Value
@@ -493,20 +493,22 @@ fehler:
         Filename2 = Path.GetFileNameWithoutExtension(Filename1)
         Filename3 = ObjData.Text & Filename2 & ".dat"
         Filename4 = ObjData.Text & Filename2
-        ' File.Copy fails if the XML already exists at the root of C:, and that ends in the error
-        ' message.
-        File.Copy(Filename1, "C:\" & Filename2 & ".xml")
+        ' File.Copy does not overwrite, so a leftover working copy is removed first. A missing
+        ' .dat from the converter ends in the error message, with the old .dat kept.
+        If File.Exists(Path.GetTempPath() & Filename2 & ".xml") Then File.Delete(Path.GetTempPath() & Filename2 & ".xml")
+        File.Copy(Filename1, Path.GetTempPath() & Filename2 & ".xml")
 
-        Shell(LocoTool.Text & "locotool.exe C:\" & Filename2 & ".xml", AppWinStyle.NormalFocus, True)
+        Shell(LocoTool.Text & "locotool.exe """ & Path.GetTempPath() & Filename2 & ".xml""", AppWinStyle.NormalFocus, True)
 
-        If File.Exists(Filename3) Then File.Delete(Filename3)
-        File.Move("C:\" & Filename2 & ".dat", Filename3)
-        File.Delete("C:\" & Filename2 & ".xml")
+        If File.Exists(Path.GetTempPath() & Filename2 & ".dat") Then File.Delete(Filename3)
+        File.Move(Path.GetTempPath() & Filename2 & ".dat", Filename3)
+        File.Delete(Path.GetTempPath() & Filename2 & ".xml")
         ListView4.Items.Add(Satz114)
 
         Exit Sub
 fehler:
         ListView4.Items.Add(Satz115)
+        File.Delete(Path.GetTempPath() & Filename2 & ".xml")
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click

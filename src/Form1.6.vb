@@ -423,18 +423,21 @@ Partial Public Class Form1
         Dim objcpath As String = ObjData.Text & Dateiname & ".dat"
         Dim objrpath As String = ObjData.Text & Dateiname
 
-        ' The tool is given the copy in C:\ and writes the encoded .dat next to it. That file is
-        ' moved below.
-        IO.File.Copy(objDat, "C:\" & Dateiname & ".xml")
+        ' The tool is given the copy in the temporary folder and writes the encoded .dat next to
+        ' it. That file is moved below. File.Copy does not overwrite, so a leftover working copy
+        ' is removed first.
+        IO.File.Delete(IO.Path.GetTempPath() & Dateiname & ".xml")
+        IO.File.Copy(objDat, IO.Path.GetTempPath() & Dateiname & ".xml")
 
         ' The final True makes Shell wait for the tool to exit, so the .dat exists before the
         ' move.
-        Shell(LocoTool.Text & "locotool.exe ""C:\" & Dateiname & ".xml""", AppWinStyle.NormalFocus, True)
+        Shell(LocoTool.Text & "locotool.exe """ & IO.Path.GetTempPath() & Dateiname & ".xml""", AppWinStyle.NormalFocus, True)
 
-        ' File.Move does not overwrite, so an existing target is deleted first.
-        If IO.File.Exists(objcpath) Then IO.File.Delete(objcpath)
-        IO.File.Move("C:\" & Dateiname & ".dat", objcpath)
-        IO.File.Delete("C:\" & Dateiname & ".xml")
+        ' File.Move does not overwrite, so the existing target is deleted first, once the tool
+        ' has written the new one.
+        If IO.File.Exists(IO.Path.GetTempPath() & Dateiname & ".dat") Then IO.File.Delete(objcpath)
+        IO.File.Move(IO.Path.GetTempPath() & Dateiname & ".dat", objcpath)
+        IO.File.Delete(IO.Path.GetTempPath() & Dateiname & ".xml")
     End Sub
 
     Private Sub KodierenToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles KodierenToolStripMenuItem1.Click
@@ -446,14 +449,16 @@ Partial Public Class Form1
         Dim objcpath As String = ObjData.Text & Dateiname & ".dat"
         Dim objrpath As String = ObjData.Text & Dateiname
 
-        IO.File.Copy(objDat, "C:\" & Dateiname & ".xml")
+        IO.File.Delete(IO.Path.GetTempPath() & Dateiname & ".xml")
+        IO.File.Copy(objDat, IO.Path.GetTempPath() & Dateiname & ".xml")
 
         ' Shell waits for the tool to exit before the move and the delete.
-        Shell(LocoTool.Text & "locotool.exe ""C:\" & Dateiname & ".xml""", AppWinStyle.NormalFocus, True)
-        ' File.Move does not overwrite, so an existing target is deleted first.
-        If IO.File.Exists(objcpath) Then IO.File.Delete(objcpath)
-        IO.File.Move("C:\" & Dateiname & ".dat", objcpath)
-        IO.File.Delete("C:\" & Dateiname & ".xml")
+        Shell(LocoTool.Text & "locotool.exe """ & IO.Path.GetTempPath() & Dateiname & ".xml""", AppWinStyle.NormalFocus, True)
+        ' File.Move does not overwrite, so the existing target is deleted first, once the tool
+        ' has written the new one.
+        If IO.File.Exists(IO.Path.GetTempPath() & Dateiname & ".dat") Then IO.File.Delete(objcpath)
+        IO.File.Move(IO.Path.GetTempPath() & Dateiname & ".dat", objcpath)
+        IO.File.Delete(IO.Path.GetTempPath() & Dateiname & ".xml")
     End Sub
 
     Private Sub TextBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox1.KeyDown

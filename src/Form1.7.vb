@@ -8,6 +8,7 @@ Partial Public Class Form1
     ''' (folder) followed by column 1 (file name).
     ''' </summary>
     Private Sub AnExtraOrtKodierenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AnExtraOrtKodierenToolStripMenuItem.Click
+        On Error Resume Next
         Dim erd As String
         Dim i As Integer
         Dim a As String
@@ -20,7 +21,7 @@ Partial Public Class Form1
 
         fod.Description = Satz120
         fod.ShowNewFolderButton = True
-        fod.ShowDialog()
+        If fod.ShowDialog() <> DialogResult.OK Then Exit Sub
         If fod.SelectedPath = "" Then Exit Sub
         ziel = fod.SelectedPath
         ' Ensures a separator so names can be appended: "D:\Out" becomes "D:\Out\", giving
@@ -43,16 +44,17 @@ Partial Public Class Form1
 
             ' File.Copy does not overwrite, so a leftover working copy from an earlier run must be
             ' removed first.
-            If File.Exists("C:\" & a & ".xml") = True Then File.Delete("C:\" & a & ".xml")
-            File.Copy(erd, "C:\" & a & ".xml")
+            If File.Exists(Path.GetTempPath() & a & ".xml") = True Then File.Delete(Path.GetTempPath() & a & ".xml")
+            File.Copy(erd, Path.GetTempPath() & a & ".xml")
             ' Wait is True, so this blocks until locotool exits. The Move below relies on locotool
-            ' having written C:\<name>.dat by then.
-            Shell(LocoTool.Text & "locotool.exe" & " " & """C:\" & a & ".xml""", AppWinStyle.NormalFocus, True)
+            ' having written <name>.dat in the temporary folder by then.
+            Shell(LocoTool.Text & "locotool.exe" & " " & """" & Path.GetTempPath() & a & ".xml""", AppWinStyle.NormalFocus, True)
 
-            ' File.Move throws if the destination exists, so an earlier result is deleted first.
-            If File.Exists(zief) = True Then File.Delete(zief)
-            File.Move("C:\" & a & ".dat", zief)
-            File.Delete("C:\" & a & ".xml")
+            ' File.Move throws if the destination exists, so an earlier result is deleted first,
+            ' once the new one is written.
+            If File.Exists(Path.GetTempPath() & a & ".dat") = True Then File.Delete(zief)
+            File.Move(Path.GetTempPath() & a & ".dat", zief)
+            File.Delete(Path.GetTempPath() & a & ".xml")
             pb.Value += 1
             Kode.Text = pb.Value
             ' Lets the progress bar and status label repaint between the blocking tool runs.
@@ -66,10 +68,11 @@ Partial Public Class Form1
     End Sub
 
     Private Sub KodiereAnExtraOrtToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KodiereAnExtraOrtToolStripMenuItem.Click
-        If ListView2.Items.Count = 0 Then Exit Sub
+        On Error Resume Next
+        If ListView2.FocusedItem Is Nothing Then Exit Sub
         fod.Description = Satz120
         fod.ShowNewFolderButton = True
-        fod.ShowDialog()
+        If fod.ShowDialog() <> DialogResult.OK Then Exit Sub
         If fod.SelectedPath = "" Then Exit Sub
         Dim ziel As String
         ziel = fod.SelectedPath
@@ -82,18 +85,20 @@ Partial Public Class Form1
         Dim zief As String
         zief = ziel & a & ".dat"
         Dim umb As String = ziel & a
-        File.Copy(erd, "C:\" & a & ".xml")
-        Shell(LocoTool.Text & "locotool.exe" & " " & """C:\" & a & ".xml""", AppWinStyle.NormalFocus, True)
-        If File.Exists(zief) = True Then File.Delete(zief)
-        File.Move("C:\" & a & ".dat", zief)
-        File.Delete("C:\" & a & ".xml")
+        If File.Exists(Path.GetTempPath() & a & ".xml") = True Then File.Delete(Path.GetTempPath() & a & ".xml")
+        File.Copy(erd, Path.GetTempPath() & a & ".xml")
+        Shell(LocoTool.Text & "locotool.exe" & " " & """" & Path.GetTempPath() & a & ".xml""", AppWinStyle.NormalFocus, True)
+        If File.Exists(Path.GetTempPath() & a & ".dat") = True Then File.Delete(zief)
+        File.Move(Path.GetTempPath() & a & ".dat", zief)
+        File.Delete(Path.GetTempPath() & a & ".xml")
     End Sub
 
     Private Sub AnExtraOrtKodierenToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AnExtraOrtKodierenToolStripMenuItem1.Click
-        If ListView3.Items.Count = 0 Then Exit Sub
+        On Error Resume Next
+        If ListView3.FocusedItem Is Nothing Then Exit Sub
         fod.Description = Satz120
         fod.ShowNewFolderButton = True
-        fod.ShowDialog()
+        If fod.ShowDialog() <> DialogResult.OK Then Exit Sub
         If fod.SelectedPath = "" Then Exit Sub
         Dim ziel As String
         ziel = fod.SelectedPath
@@ -105,11 +110,12 @@ Partial Public Class Form1
         Dim zief As String
         zief = ziel & a & ".dat"
         Dim umb As String = ziel & a
-        File.Copy(erd, "C:\" & a & ".xml")
-        Shell(LocoTool.Text & "locotool.exe" & " " & """C:\" & a & ".xml""", AppWinStyle.NormalFocus, True)
-        If File.Exists(zief) = True Then File.Delete(zief)
-        File.Move("C:\" & a & ".dat", zief)
-        File.Delete("C:\" & a & ".xml")
+        If File.Exists(Path.GetTempPath() & a & ".xml") = True Then File.Delete(Path.GetTempPath() & a & ".xml")
+        File.Copy(erd, Path.GetTempPath() & a & ".xml")
+        Shell(LocoTool.Text & "locotool.exe" & " " & """" & Path.GetTempPath() & a & ".xml""", AppWinStyle.NormalFocus, True)
+        If File.Exists(Path.GetTempPath() & a & ".dat") = True Then File.Delete(zief)
+        File.Move(Path.GetTempPath() & a & ".dat", zief)
+        File.Delete(Path.GetTempPath() & a & ".xml")
     End Sub
 
     ''' <summary>

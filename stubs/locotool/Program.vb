@@ -56,7 +56,7 @@ Module Program
 
     Sub Encode(ByVal xmlPath As String, ByVal dat As String)
         Dim xml As String = File.ReadAllText(xmlPath)
-        Dim written As String = Path.GetFullPath(dat) & ".tmp"
+        Dim written As String = dat & ".tmp"
         If File.Exists(written) Then File.Delete(written)
         Using archive As ZipArchive = ZipFile.Open(written, ZipArchiveMode.Create)
             Using writer As New StreamWriter(archive.CreateEntry("object.xml").Open())
@@ -68,13 +68,9 @@ Module Program
                 n += 1
             Next
         End Using
-        ' Under Mono, File.Exists, Move and Delete take a relative "C:\name" as a plain file name in
-        ' the working folder, while streams and copies map it into the folder "C:". The .dat is
-        ' moved whole to the name as given, and so is the input, so that the caller's File.Move
-        ' and File.Delete find both. On Windows both names are the same file.
+        ' The .dat appears only once it is whole.
         If File.Exists(dat) Then File.Delete(dat)
         File.Move(written, dat)
-        If Path.GetFullPath(xmlPath) <> xmlPath Then File.Move(Path.GetFullPath(xmlPath), xmlPath)
     End Sub
 
 End Module

@@ -106,14 +106,45 @@ Public Class ConverterTests
 
     <Fact>
     Public Sub EncodeAllWritesEachListedObjectIntoTheObjectFolder()
+        Dat("loco 3", "Delta")
         Dim f As Form1 = Decode()
         File.Delete(Objs & "loco1.dat")
         File.WriteAllText(Objs & "loco2.dat", "old")
+        ' A name with a space reaches the converter whole.
+        File.WriteAllText(Decoded & "loco 3.xml", File.ReadAllText(Decoded & "loco 3.xml").Replace(">500<", ">501<"))
         f.AlleKodierenToolStripMenuItem.PerformClick()
-        For Each name As String In {"loco1", "loco2"}
+        For Each name As String In {"loco1", "loco2", "loco 3"}
             Assert.Equal(File.ReadAllLines(Decoded & name & ".xml").Where(Function(l) Not l.StartsWith("<pngfile>")), Values(Objs & name & ".dat"))
+            Assert.False(File.Exists(Path.GetTempPath() & name & ".xml"))
         Next
-        Assert.Empty(Directory.GetFiles(Path.Combine(Work, "C:")))
+    End Sub
+
+    <Fact>
+    Public Sub AFailingConverterKeepsTheObjectFiles()
+        Dim f As Form1 = Decode()
+        Dim other As String = Path.Combine(Work, "other") & "/"
+        Directory.CreateDirectory(other)
+        File.WriteAllText(other & "loco1.dat", "old")
+        Dim before As Byte() = File.ReadAllBytes(Objs & "loco1.dat")
+        f.LocoTool.Text = "/no/converter/"
+        f.AlleKodierenToolStripMenuItem.PerformClick()
+        f.ListView2.Items(Array.IndexOf(Names(f.ListView2), "Alpha")).Focused = True
+        f.XMLKodierenToolStripMenuItem.PerformClick()
+        Assert.Equal("Error: the object could not be encoded", f.ListView4.Items(f.ListView4.Items.Count - 1).Text)
+        f.KodierenToolStripMenuItem.PerformClick()
+        f.TextBox1.Text = "alp"
+        Click(f.Button3)
+        f.ListView3.Items(0).Focused = True
+        f.KodierenToolStripMenuItem1.PerformClick()
+        Assert.Equal(before, File.ReadAllBytes(Objs & "loco1.dat"))
+
+        f.fod.SelectedPath = other
+        For Each command As ToolStripMenuItem In {f.AnExtraOrtKodierenToolStripMenuItem, f.KodiereAnExtraOrtToolStripMenuItem, f.AnExtraOrtKodierenToolStripMenuItem1}
+            Answer(Press("OK"))
+            command.PerformClick()
+        Next
+        Assert.Equal("old", File.ReadAllText(other & "loco1.dat"))
+        Assert.False(File.Exists(Path.GetTempPath() & "loco1.xml"))
     End Sub
 
     <Fact>
@@ -123,14 +154,17 @@ Public Class ConverterTests
         File.Delete(Objs & "loco2.dat")
         Dim alpha As Integer = Array.IndexOf(f.ListView2.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray(), "Alpha")
         f.ListView2.Items(alpha).Focused = True
+        ' A working copy left over from an earlier run is replaced, not encoded.
+        File.WriteAllText(Path.GetTempPath() & "loco1.xml", "<stale/>")
         f.XMLKodierenToolStripMenuItem.PerformClick()
         Assert.True(File.Exists(Objs & "loco1.dat"))
         Assert.False(File.Exists(Objs & "loco2.dat"))
         Assert.Equal("Object encoded", f.ListView4.Items(f.ListView4.Items.Count - 1).Text)
 
         File.Delete(Objs & "loco1.dat")
+        File.WriteAllText(Path.GetTempPath() & "loco1.xml", "<stale/>")
         f.KodierenToolStripMenuItem.PerformClick()
-        Assert.True(File.Exists(Objs & "loco1.dat"))
+        Assert.Equal(Values(Objs & "loco1.dat"), File.ReadAllLines(Decoded & "loco1.xml").Where(Function(l) Not l.StartsWith("<pngfile>")))
 
         f.TextBox1.Text = "alp"
         Click(f.Button3)
@@ -151,24 +185,35 @@ Public Class ConverterTests
         Dim f As Form1 = Decode()
         Dim other As String = Path.Combine(Work, "other")
         Directory.CreateDirectory(other)
+        ' With no row focused, no folder is asked for.
+        Assert.Equal(0, Dialogs(Sub() f.KodiereAnExtraOrtToolStripMenuItem.PerformClick()))
         f.fod.SelectedPath = other
-        Answer(Close)
+        Answer(Press("OK"))
         f.AnExtraOrtKodierenToolStripMenuItem.PerformClick()
         Assert.Equal({"loco1.dat", "loco2.dat"}, Directory.GetFiles(other).Select(Function(p) Path.GetFileName(p)).OrderBy(Function(s) s))
 
         For Each p As String In Directory.GetFiles(other)
             File.Delete(p)
         Next
+        ' Cancel after an earlier choice writes nothing.
+        Answer(Press("Cancel"))
+        f.AnExtraOrtKodierenToolStripMenuItem.PerformClick()
+        Assert.Empty(Directory.GetFiles(other))
+
         f.ListView2.Items(0).Focused = True
-        Answer(Close)
+        Dim name As String = Path.GetFileNameWithoutExtension(f.ListView2.Items(0).SubItems(1).Text)
+        ' A working copy left over from an earlier run is replaced.
+        File.WriteAllText(Path.GetTempPath() & name & ".xml", "<stale/>")
+        Answer(Press("OK"))
         f.KodiereAnExtraOrtToolStripMenuItem.PerformClick()
-        Assert.Equal({f.ListView2.Items(0).SubItems(1).Text.Replace(".xml", ".dat")}, Directory.GetFiles(other).Select(Function(p) Path.GetFileName(p)))
+        Assert.Equal({name & ".dat"}, Directory.GetFiles(other).Select(Function(p) Path.GetFileName(p)))
+        Assert.Equal(File.ReadAllLines(Decoded & name & ".xml").Where(Function(l) Not l.StartsWith("<pngfile>")), Values(other & "/" & name & ".dat"))
 
         f.TextBox1.Text = "beta"
         Click(f.Button3)
         f.ListView3.Items(0).Focused = True
         File.Delete(other & "/loco2.dat")
-        Answer(Close)
+        Answer(Press("OK"))
         f.AnExtraOrtKodierenToolStripMenuItem1.PerformClick()
         Assert.True(File.Exists(other & "/loco2.dat"))
     End Sub

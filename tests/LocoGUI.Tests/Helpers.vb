@@ -3,8 +3,8 @@ Imports System.Drawing
 Imports System.Reflection
 
 ''' <summary>
-''' Each test gets a fresh working folder (options.dat, the "C:" folder of the encode commands,
-''' an object folder objs/) and an empty Decoded, lastid.dat and logfile.txt beside the exe.
+''' Each test gets a fresh working folder (options.dat, an object folder objs/) and an empty
+''' Decoded, lastid.dat and logfile.txt beside the exe.
 ''' </summary>
 Public MustInherit Class Setup
     Implements IDisposable
@@ -16,7 +16,6 @@ Public MustInherit Class Setup
     Private ReadOnly Forms As New List(Of Form)
 
     Protected Sub New()
-        Directory.CreateDirectory(Path.Combine(Work, "C:"))
         Directory.CreateDirectory(Objs)
         Environment.CurrentDirectory = Work
         If Directory.Exists(Decoded) Then Directory.Delete(Decoded, True)
