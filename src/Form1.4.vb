@@ -277,7 +277,7 @@ Springe:    capacity = capacity + 1
         Loop
         ' Index of the last listed sprite, or -1 when none was listed.
         anzi = ListView5.Items.Count - 1
-        PictureBox1.Image = System.Drawing.Bitmap.FromFile(Grafikpfad)
+        PictureBox1.Image = System.Drawing.Bitmap.FromFile(ListView5.Items(0).Text)
         ' ListView4 is not cleared here, so each selection appends another row.
         ListView4.Items.Add(Satz105)
     End Sub
@@ -537,7 +537,7 @@ Springe:    capacity = capacity + 1
         Loop
         ' The result is -1 when no sprite was listed.
         anzi = ListView5.Items.Count - 1
-        PictureBox1.Image = System.Drawing.Bitmap.FromFile(Grafikpfad)
+        PictureBox1.Image = System.Drawing.Bitmap.FromFile(ListView5.Items(0).Text)
         ListView4.Items.Add(Satz105)
     End Sub
 

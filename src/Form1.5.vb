@@ -136,13 +136,13 @@ Partial Public Class Form1
                 ' lengths.
                 If Len(LID.Text) = "1" Then
                     If Mid(line_of_text, Z, 33) = "<description num=" & Chr(34) & "0" & Chr(34) & " language=" & Chr(34) & LID.Text & Chr(34) Then
-                        sw.WriteLine("<description num=" & Chr(34) & "0" & Chr(34) & " language=" & Chr(34) & LID.Text & Chr(34) & ">" & ID.Text & "</description>")
+                        sw.WriteLine("<description num=" & Chr(34) & "0" & Chr(34) & " language=" & Chr(34) & LID.Text & Chr(34) & ">" & System.Security.SecurityElement.Escape(ID.Text) & "</description>")
                         Obsolet = "OK"
                         Exit For
                     End If
                 Else
                     If Mid(line_of_text, Z, 34) = "<description num=" & Chr(34) & "0" & Chr(34) & " language=" & Chr(34) & LID.Text & Chr(34) Then
-                        sw.WriteLine("<description num=" & Chr(34) & "0" & Chr(34) & " language=" & Chr(34) & LID.Text & Chr(34) & ">" & ID.Text & "</description>")
+                        sw.WriteLine("<description num=" & Chr(34) & "0" & Chr(34) & " language=" & Chr(34) & LID.Text & Chr(34) & ">" & System.Security.SecurityElement.Escape(ID.Text) & "</description>")
                         Obsolet = "OK"
                         Exit For
                     End If
@@ -635,7 +635,7 @@ fehler:
     Private Sub EinzelneXMLLesenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EinzelneXMLLesenToolStripMenuItem.Click
         ofd.Filter = " Locotool XML (*.xml)|*.xml"
         ofd.Title = Satz127
-        ofd.ShowDialog()
+        If ofd.ShowDialog() <> DialogResult.OK Then Exit Sub
         If ofd.FileName = "" Then
             Exit Sub
         End If
@@ -670,7 +670,7 @@ fehler:
                                     ' join whatever is already listed.
                                     With ListView2.Items.Add(reader.ReadString)
                                         .SubItems.Add(Path.GetFileName(ofd.FileName))
-                                        .SubItems.Add(Application.StartupPath & "\Decoded\")
+                                        .SubItems.Add(Path.GetDirectoryName(ofd.FileName) & "\")
                                     End With
                                 End If
                             End If

@@ -518,7 +518,7 @@ Partial Public Class Form1
         ToolStripStatusLabel3.Text = Satz109
         fod.Description = Satz120
         fod.ShowNewFolderButton = False
-        fod.ShowDialog()
+        If fod.ShowDialog() <> DialogResult.OK Then Exit Sub
         ' An empty selection ends the handler before the list is cleared.
         If fod.SelectedPath = "" Then Exit Sub
         Dim ObjDir As String = fod.SelectedPath

@@ -142,6 +142,8 @@ Partial Public Class Form1
         Dim lan As Integer = ListView7.FocusedItem.Index
 
         Dim neu As String = InputBox(Satz121, Satz122, ListView7.FocusedItem.Text)
+        ' Cancel gives an empty text and changes nothing.
+        If neu = "" Then Exit Sub
         With ListView7.FocusedItem
             .Text = neu
             ' Column 1 is refreshed from the new ID and Label24.Text so it matches column 0.
@@ -161,6 +163,7 @@ Partial Public Class Form1
         Dim i As Integer
         Dim anz As Integer = ListView7.Items.Count - 1
         Dim neu As String = InputBox(Satz123, Satz124, ListView7.FocusedItem.SubItems(3).Text)
+        If neu = "" Then Exit Sub
         For i = 0 To anz
             If ListView7.Items(i).SubItems(2).Text = sm Then
                 With ListView7.Items(i)

@@ -103,13 +103,13 @@ Rescan:
                     End Select
 
                 Case 2
-                    sw.WriteLine("<description num=""0"" language=""0"">" + TextBox2.Text + "</description>")
+                    sw.WriteLine("<description num=""0"" language=""0"">" + System.Security.SecurityElement.Escape(TextBox2.Text) + "</description>")
 
                 Case 3
-                    sw.WriteLine("<description num=""0"" language=""1"">" + TextBox2.Text + "</description>")
+                    sw.WriteLine("<description num=""0"" language=""1"">" + System.Security.SecurityElement.Escape(TextBox2.Text) + "</description>")
 
                 Case 4
-                    sw.WriteLine("<description num=""0"" language=""3"">" + TextBox2.Text + "</description>")
+                    sw.WriteLine("<description num=""0"" language=""3"">" + System.Security.SecurityElement.Escape(TextBox2.Text) + "</description>")
 
                 Case 5
                     sw.WriteLine("<object class=""0x97"" subclass=""0x118280"" name=""" + TextBox3.Text + """><chunk compression=""1"">")

@@ -68,11 +68,19 @@ Public Class ConverterTests
 
         For Each name As String In {"one", "two"}
             f.ofd.FileName = Decoded & name & ".xml"
-            Answer(Close)
+            Answer(Press("Open"))
             f.EinzelneXMLLesenToolStripMenuItem.PerformClick()
         Next
         Assert.Equal({"One", "Two"}, Names(f.ListView2))
         Assert.Equal("two.xml", f.ListView2.Items(1).SubItems(1).Text)
+
+        ' A file from another folder is read from there when it is chosen.
+        Vehicle(Path.Combine(Work, "other"), "three", "Three")
+        f.ofd.FileName = Path.Combine(Work, "other", "three.xml")
+        Answer(Press("Open"))
+        f.EinzelneXMLLesenToolStripMenuItem.PerformClick()
+        Choose(f.ListView2, 2)
+        Assert.Equal("Three (0)", f.ID.Text)
     End Sub
 
     <Fact>
@@ -89,7 +97,7 @@ Public Class ConverterTests
         Assert.Equal({"Alpha", "Beta"}, Names(f.ListView2))
 
         f.fod.SelectedPath = other
-        Answer(Close)
+        Answer(Press("OK"))
         f.VonExtraOrtDekodierenToolStripMenuItem.PerformClick()
         Assert.Equal({"Beta"}, Names(f.ListView2))
         Assert.True(File.Exists(Decoded & "loco2.xml"))

@@ -59,7 +59,7 @@ Public Class EditTests
         Dim f As Form1 = Two()
         Dim alpha As Integer = Row(f.ListView2, "Alpha")
         Choose(f.ListView2, alpha)
-        f.ID.Text = "Alpha Mk2"
+        f.ID.Text = "Alpha & Mk2"
         f.PS.Text = "650"
         f.Geschwindigkeit.Text = "75"
         f.Costind.Text = "5"
@@ -77,7 +77,7 @@ Public Class EditTests
         f.ID.Text = ""
         f.PS.Text = ""
         Choose(f.ListView2, alpha)
-        Assert.Equal("Alpha Mk2", f.ID.Text)
+        Assert.Equal("Alpha & Mk2", f.ID.Text)
         Assert.Equal({"650", "75", "80", "1900", "65535", "70", "5", "120", "4", "95", "25", "0", "0"},
                      {f.PS.Text, f.Geschwindigkeit.Text, f.Gewicht.Text, f.Ab.Text, f.Bis.Text, f.Zuverlässigkeit.Text, f.Costind.Text, f.Costfact.Text, f.Runcostind.Text, f.Runcostfact.Text, f.Rackspeed.Text, f.rackrail.Text, f.cc.Text})
         Assert.Equal({"2|Coal|0|44", "5|Grain|0|44", "7|Goods|1|10"}, Cargo(f))
@@ -98,6 +98,12 @@ Public Class EditTests
         Answer(Press("OK", "5"))
         f.IDÄndernToolStripMenuItem.PerformClick()
         Answer(Press("OK", "12"))
+        f.MengeÄndernToolStripMenuItem.PerformClick()
+        Assert.Equal({"5|Grain|0|12", "3|Iron ore|0|12", "7|Goods|1|10"}, Cargo(f))
+        ' Cancel changes nothing.
+        Answer(Press("Cancel"))
+        f.IDÄndernToolStripMenuItem.PerformClick()
+        Answer(Press("Cancel"))
         f.MengeÄndernToolStripMenuItem.PerformClick()
         Assert.Equal({"5|Grain|0|12", "3|Iron ore|0|12", "7|Goods|1|10"}, Cargo(f))
 
@@ -153,7 +159,7 @@ Public Class EditTests
                    Assert.Equal("Copy of Alpha", c.Label7.Text)
                    id = c.TextBox3.Text
                    c.TextBox1.Text = "gamma"
-                   c.TextBox2.Text = "Gamma"
+                   c.TextBox2.Text = "Gamma & Co"
                    c.Button1.PerformClick()
                End Sub)
         f.KopieDesObjektesToolStripMenuItem.PerformClick()
@@ -163,7 +169,7 @@ Public Class EditTests
 
         Dim xml As String() = File.ReadAllLines(Decoded & "gamma.xml")
         Assert.Contains("<object class=""0x97"" subclass=""0x118280"" name=""" & id & """><chunk compression=""1"">", xml)
-        Assert.Equal(3, xml.Count(Function(l) l.StartsWith("<description") AndAlso l.EndsWith(">Gamma</description>")))
+        Assert.Equal(3, xml.Count(Function(l) l.StartsWith("<description") AndAlso l.EndsWith(">Gamma &amp; Co</description>")))
         Assert.Contains("<pngfile>" & (Exe & "\Decoded\gamma").Replace("\", "\\") & "\\007.png</pngfile>", xml)
         Assert.Contains("<variable name=""power"" size=""2"">500</variable>", xml)
         Assert.Equal(File.ReadAllBytes(Decoded & "loco1/005.png"), File.ReadAllBytes(Decoded & "gamma/005.png"))
@@ -171,6 +177,8 @@ Public Class EditTests
         Answer(Sub(d) CType(d, Form3).Button2.PerformClick())
         f.KopieDesObjektesToolStripMenuItem.PerformClick()
         Assert.Equal(3, Directory.GetFiles(Decoded, "*.xml").Length)
+        f.NurXMLLesenToolStripMenuItem.PerformClick()
+        Assert.Equal({"Alpha", "Beta", "Gamma & Co"}, Names(f.ListView2))
     End Sub
 
     <Fact>
