@@ -547,6 +547,7 @@ Springe:    capacity = capacity + 1
         Dim Form As New Form4
         Form.Label5.Text = Label24.Text
         Form.ShowDialog()
+        Form.Dispose()
     End Sub
 
     Private Sub TestToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)

@@ -241,12 +241,15 @@ Partial Public Class Form1
         fs.Close()
         fs2.Close()
 
-        ListView4.Items.Add(Satz107)
         File.Delete(Satz)
         File.Move(Path2, ListView2.FocusedItem.SubItems(2).Text & Satz1 & ".xml")
+        ListView4.Items.Add(Satz107)
         Exit Sub
-' Any error in the rewrite lands here, and only the failure message is added to the log list.
+' Any error in the rewrite lands here: only the failure message is added to the log list, and
+' the files that are still open are closed.
 fehler: ListView4.Items.Add(Satz106)
+        If fs IsNot Nothing Then fs.Close()
+        If fs2 IsNot Nothing Then fs2.Close()
     End Sub
 
     Private Sub KopieDesObjektesToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KopieDesObjektesToolStripMenuItem.Click
@@ -259,6 +262,7 @@ fehler: ListView4.Items.Add(Satz106)
         Form3.Label7.Text = Satz143 & " " & ListView2.SelectedItems(0).Text
         Form3.Label8.Text = Label24.Text
         Form3.ShowDialog()
+        Form3.Dispose()
         Exit Sub
 fehler:
     End Sub

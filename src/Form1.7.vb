@@ -126,7 +126,10 @@ Partial Public Class Form1
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         On Error Resume Next
         If ListView5.Items.Count = 0 Then Exit Sub
+        Dim vorher As Image = PictureBox1.Image
         PictureBox1.Image = Image.FromFile(ListView5.Items(imga).Text)
+        ' The image shown before is released once another one replaces it.
+        If PictureBox1.Image IsNot vorher Then vorher.Dispose()
         imga += 1
 
         If imga > anzi Then imga = 0
@@ -192,6 +195,7 @@ Partial Public Class Form1
         ' The text is passed in before the modal dialog opens, so Form5 can use it while loading.
         frm.Label2.Text = Label24.Text
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Sub MenuStrip1_ItemClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles MenuStrip1.ItemClicked
