@@ -109,7 +109,12 @@ Public Class ConverterTests
         Directory.CreateDirectory(check)
         File.Copy(dat, check & "/x.dat", True)
         LocoTool(check & "/x.dat")
-        Return File.ReadAllLines(check & "/x.xml").Where(Function(l) Not l.StartsWith("<pngfile>")).ToArray()
+        Return Lines(check & "/x.xml")
+    End Function
+
+    ''' <summary>The lines of an object XML without its sprite paths.</summary>
+    Private Shared Function Lines(xml As String) As String()
+        Return File.ReadAllLines(xml).Where(Function(l) Not l.StartsWith("<pngfile>")).ToArray()
     End Function
 
     <Fact>
@@ -122,7 +127,7 @@ Public Class ConverterTests
         File.WriteAllText(Decoded & "loco 3.xml", File.ReadAllText(Decoded & "loco 3.xml").Replace(">500<", ">501<"))
         f.AlleKodierenToolStripMenuItem.PerformClick()
         For Each name As String In {"loco1", "loco2", "loco 3"}
-            Assert.Equal(File.ReadAllLines(Decoded & name & ".xml").Where(Function(l) Not l.StartsWith("<pngfile>")), Values(Objs & name & ".dat"))
+            Assert.Equal(Lines(Decoded & name & ".xml"), Values(Objs & name & ".dat"))
             Assert.False(File.Exists(Path.GetTempPath() & name & ".xml"))
         Next
     End Sub
@@ -136,9 +141,9 @@ Public Class ConverterTests
         Dim before As Byte() = File.ReadAllBytes(Objs & "loco1.dat")
         f.LocoTool.Text = "/no/converter/"
         f.AlleKodierenToolStripMenuItem.PerformClick()
-        f.ListView2.Items(Array.IndexOf(Names(f.ListView2), "Alpha")).Focused = True
+        f.ListView2.Items(Row(f.ListView2, "Alpha")).Focused = True
         f.XMLKodierenToolStripMenuItem.PerformClick()
-        Assert.Equal("Error: the object could not be encoded", f.ListView4.Items(f.ListView4.Items.Count - 1).Text)
+        Assert.Equal("Error: the object could not be encoded", Log(f))
         f.KodierenToolStripMenuItem.PerformClick()
         f.TextBox1.Text = "alp"
         Click(f.Button3)
@@ -160,19 +165,19 @@ Public Class ConverterTests
         Dim f As Form1 = Decode()
         File.Delete(Objs & "loco1.dat")
         File.Delete(Objs & "loco2.dat")
-        Dim alpha As Integer = Array.IndexOf(f.ListView2.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray(), "Alpha")
+        Dim alpha As Integer = Row(f.ListView2, "Alpha")
         f.ListView2.Items(alpha).Focused = True
         ' A working copy left over from an earlier run is replaced, not encoded.
         File.WriteAllText(Path.GetTempPath() & "loco1.xml", "<stale/>")
         f.XMLKodierenToolStripMenuItem.PerformClick()
         Assert.True(File.Exists(Objs & "loco1.dat"))
         Assert.False(File.Exists(Objs & "loco2.dat"))
-        Assert.Equal("Object encoded", f.ListView4.Items(f.ListView4.Items.Count - 1).Text)
+        Assert.Equal("Object encoded", Log(f))
 
         File.Delete(Objs & "loco1.dat")
         File.WriteAllText(Path.GetTempPath() & "loco1.xml", "<stale/>")
         f.KodierenToolStripMenuItem.PerformClick()
-        Assert.Equal(Values(Objs & "loco1.dat"), File.ReadAllLines(Decoded & "loco1.xml").Where(Function(l) Not l.StartsWith("<pngfile>")))
+        Assert.Equal(Values(Objs & "loco1.dat"), Lines(Decoded & "loco1.xml"))
 
         f.TextBox1.Text = "alp"
         Click(f.Button3)
@@ -180,12 +185,12 @@ Public Class ConverterTests
         File.WriteAllText(Decoded & "loco1.xml", File.ReadAllText(Decoded & "loco1.xml").Replace(">500<", ">501<"))
         f.ListView3.Items(0).Focused = True
         f.KodierenToolStripMenuItem1.PerformClick()
-        Assert.Equal(Values(Objs & "loco1.dat"), File.ReadAllLines(Decoded & "loco1.xml").Where(Function(l) Not l.StartsWith("<pngfile>")))
+        Assert.Equal(Values(Objs & "loco1.dat"), Lines(Decoded & "loco1.xml"))
 
         ' A missing XML is logged as a failure.
         File.Delete(Decoded & "loco1.xml")
         f.XMLKodierenToolStripMenuItem.PerformClick()
-        Assert.Equal("Error: the object could not be encoded", f.ListView4.Items(f.ListView4.Items.Count - 1).Text)
+        Assert.Equal("Error: the object could not be encoded", Log(f))
     End Sub
 
     <Fact>
@@ -215,7 +220,7 @@ Public Class ConverterTests
         Answer(Press("OK"))
         f.KodiereAnExtraOrtToolStripMenuItem.PerformClick()
         Assert.Equal({name & ".dat"}, Directory.GetFiles(other).Select(Function(p) Path.GetFileName(p)))
-        Assert.Equal(File.ReadAllLines(Decoded & name & ".xml").Where(Function(l) Not l.StartsWith("<pngfile>")), Values(other & "/" & name & ".dat"))
+        Assert.Equal(Lines(Decoded & name & ".xml"), Values(other & "/" & name & ".dat"))
 
         f.TextBox1.Text = "beta"
         Click(f.Button3)

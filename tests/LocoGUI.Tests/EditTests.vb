@@ -13,16 +13,8 @@ Public Class EditTests
         Return f
     End Function
 
-    Private Shared Function Row(list As ListView, name As String) As Integer
-        Return list.Items.Cast(Of ListViewItem).First(Function(i) i.Text = name).Index
-    End Function
-
     Private Shared Function Cargo(f As Form1) As String()
         Return f.ListView7.Items.Cast(Of ListViewItem).Select(Function(i) String.Join("|", i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text))).ToArray()
-    End Function
-
-    Private Shared Function Log(f As Form1) As String
-        Return f.ListView4.Items(f.ListView4.Items.Count - 1).Text
     End Function
 
     <Fact>

@@ -120,6 +120,15 @@ Public MustInherit Class Setup
         Return list.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).OrderBy(Function(s) s).ToArray()
     End Function
 
+    Protected Shared Function Row(list As ListView, name As String) As Integer
+        Return list.Items.Cast(Of ListViewItem).First(Function(i) i.Text = name).Index
+    End Function
+
+    ''' <summary>The newest line of the log list.</summary>
+    Protected Shared Function Log(f As LocoGUI.Form1) As String
+        Return f.ListView4.Items(f.ListView4.Items.Count - 1).Text
+    End Function
+
     ''' <summary>Raises a control's event through its protected On… method, as a click or key does.</summary>
     Protected Shared Sub Raise(target As Object, method As String, e As EventArgs)
         target.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public, Nothing, {e.GetType()}, Nothing).Invoke(target, {e})
