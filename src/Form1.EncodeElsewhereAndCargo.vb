@@ -14,7 +14,6 @@ Partial Public Class Form1
         Dim a As String
         Dim ziel As String
         Dim zief As String
-        Dim umb As String
 
         Dim anz As Integer
         anz = ListView2.Items.Count - 1
@@ -40,7 +39,6 @@ Partial Public Class Form1
 
             a = Path.GetFileNameWithoutExtension(erd)
             zief = ziel & a & ".dat"
-            umb = ziel & a
 
             ' File.Copy does not overwrite, so a leftover working copy from an earlier run must be
             ' removed first.
@@ -84,7 +82,6 @@ Partial Public Class Form1
         a = Path.GetFileNameWithoutExtension(erd)
         Dim zief As String
         zief = ziel & a & ".dat"
-        Dim umb As String = ziel & a
         If File.Exists(Path.GetTempPath() & a & ".xml") = True Then File.Delete(Path.GetTempPath() & a & ".xml")
         File.Copy(erd, Path.GetTempPath() & a & ".xml")
         Shell(LocoTool.Text & "locotool.exe" & " " & """" & Path.GetTempPath() & a & ".xml""", AppWinStyle.NormalFocus, True)
@@ -109,7 +106,6 @@ Partial Public Class Form1
         a = Path.GetFileNameWithoutExtension(erd)
         Dim zief As String
         zief = ziel & a & ".dat"
-        Dim umb As String = ziel & a
         If File.Exists(Path.GetTempPath() & a & ".xml") = True Then File.Delete(Path.GetTempPath() & a & ".xml")
         File.Copy(erd, Path.GetTempPath() & a & ".xml")
         Shell(LocoTool.Text & "locotool.exe" & " " & """" & Path.GetTempPath() & a & ".xml""", AppWinStyle.NormalFocus, True)
@@ -142,7 +138,6 @@ Partial Public Class Form1
     Private Sub IDÄndernToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IDÄndernToolStripMenuItem.Click
         On Error Resume Next
         If ListView7.Items.Count = 0 Then Exit Sub
-        Dim lan As Integer = ListView7.FocusedItem.Index
 
         Dim neu As String = InputBox(Satz121, Satz122, ListView7.FocusedItem.Text)
         ' Cancel gives an empty text and changes nothing.
@@ -158,8 +153,6 @@ Partial Public Class Form1
     Private Sub MengeÄndernToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MengeÄndernToolStripMenuItem.Click
         On Error Resume Next
         If ListView7.Items.Count = 0 Then Exit Sub
-        Dim lan As Integer = ListView7.FocusedItem.Index
-        Dim sl As String = "0"
         ' The new quantity is applied to every row whose column 2 equals the focused row's column
         ' 2, not only the focused row.
         Dim sm As Integer = ListView7.FocusedItem.SubItems(2).Text

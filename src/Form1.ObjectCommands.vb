@@ -281,7 +281,7 @@ fehler:
         Cancled = 0
         ToolStripStatusLabel3.Text = Satz109
 
-        Dim datei, Rückgabe, Filename2, Filename4 As String
+        Dim datei, Rückgabe, Filename4 As String
         ' Here Obsolet marks whether the current object element has class 0x97; only then are its
         ' descriptions listed. It is declared outside the file loop, so it carries over from file
         ' to file until the next object element resets it.
@@ -298,7 +298,6 @@ fehler:
             If Cancled = 1 Then Exit For
             If Path.GetExtension(datei.ToLower) = ".dat" Then
                 Rückgabe = Application.StartupPath & "\Decoded\" & Path.GetFileNameWithoutExtension(datei) & ".dat"
-                Filename2 = Path.GetFileNameWithoutExtension(datei)
                 Filename4 = Path.GetFileNameWithoutExtension(datei) & ".xml"
 
 
@@ -444,7 +443,7 @@ fehler:
     ''' </summary>
     Private Sub AlleKodierenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AlleKodierenToolStripMenuItem.Click
         On Error Resume Next
-        Dim Filename1, Filename2, Filename3, Filename7 As String
+        Dim Filename1, Filename2, Filename7 As String
         Dim a, c As Integer
 
         ' With an empty list c is -1 and the loop does not run.
@@ -460,7 +459,6 @@ fehler:
             Filename2 = Path.GetFileNameWithoutExtension(ListView2.Items.Item(a).SubItems(2).Text & ListView2.Items.Item(a).SubItems(1).Text)
 
             Filename7 = ObjData.Text & Filename2 & ".dat"
-            Filename3 = ObjData.Text & Filename2
 
             ' The converter runs on a copy in the temporary folder. The .dat it writes there is
             ' moved into ObjData, replacing the existing one only once it is written, and the
@@ -492,11 +490,10 @@ fehler:
         ' message.
         If ListView2.Items.Count = 0 Then Exit Sub
         On Error GoTo fehler
-        Dim Filename1, Filename2, Filename3, Filename4 As String
+        Dim Filename1, Filename2, Filename3 As String
         Filename1 = ListView2.FocusedItem.SubItems(2).Text & ListView2.FocusedItem.SubItems(1).Text
         Filename2 = Path.GetFileNameWithoutExtension(Filename1)
         Filename3 = ObjData.Text & Filename2 & ".dat"
-        Filename4 = ObjData.Text & Filename2
         ' File.Copy does not overwrite, so a leftover working copy is removed first. A missing
         ' .dat from the converter ends in the error message, with the old .dat kept.
         If File.Exists(Path.GetTempPath() & Filename2 & ".xml") Then File.Delete(Path.GetTempPath() & Filename2 & ".xml")
@@ -526,8 +523,6 @@ fehler:
 
         ' Länge des durchsuchten Textes
         Dim Laenge As Integer
-
-        Dim blah As Integer = 0
 
         ListView2.Focus()
 

@@ -168,7 +168,6 @@ Partial Public Class Form1
         ' inside the same folder.
         Dim IMLpath As String = ListView3.FocusedItem.SubItems(2).Text & Dateiname & "\"
         IML = IO.Directory.GetFiles(IMLpath)
-        Dim tmpj As Integer = 0
         ' The number of sprite files to scan is Anir times Spir, divided by AD, times Tilt, minus
         ' one. For example, Anir 2, Spir 32, AD 1 and Tilt 1 give 63, and AD 2 halves that to 31.
         ' The texts are converted to numbers by late binding, and CInt rounds the result.
@@ -371,7 +370,6 @@ Partial Public Class Form1
 
         Dim IMLpath As String = ListView3.FocusedItem.SubItems(2).Text & Dateiname & "\"
         IML = IO.Directory.GetFiles(IMLpath)
-        Dim tmpj As Integer = 0
         Dim TempImageSuite As Integer = CInt(Anir.Text * Spir.Text / AD.Text * Tilt.Text - 1)
         Dim tmpi As Integer = 0
         Dim l As Integer = 0
@@ -421,7 +419,6 @@ Partial Public Class Form1
         Dim objDat As String = ListView2.FocusedItem.SubItems(2).Text & ListView2.FocusedItem.SubItems(1).Text
         Dim Dateiname As String = IO.Path.GetFileNameWithoutExtension(objDat)
         Dim objcpath As String = ObjData.Text & Dateiname & ".dat"
-        Dim objrpath As String = ObjData.Text & Dateiname
 
         ' The tool is given the copy in the temporary folder and writes the encoded .dat next to
         ' it. That file is moved below. File.Copy does not overwrite, so a leftover working copy
@@ -447,7 +444,6 @@ Partial Public Class Form1
         Dim objDat As String = ListView3.FocusedItem.SubItems(2).Text & ListView3.FocusedItem.SubItems(1).Text
         Dim Dateiname As String = IO.Path.GetFileNameWithoutExtension(objDat)
         Dim objcpath As String = ObjData.Text & Dateiname & ".dat"
-        Dim objrpath As String = ObjData.Text & Dateiname
 
         IO.File.Delete(IO.Path.GetTempPath() & Dateiname & ".xml")
         IO.File.Copy(objDat, IO.Path.GetTempPath() & Dateiname & ".xml")
@@ -471,7 +467,6 @@ Partial Public Class Form1
             ' The match is case-insensitive because both sides are lower-cased.
             Dim Obj2 As String = TextBox1.Text.ToLower
             Dim Length As Integer
-            Dim gf0 As Integer = 0
             ListView2.Focus()
             For Pos = 0 To ItemAnz
                 Objekt = ListView2.Items(Pos).Text.ToLower
@@ -532,14 +527,13 @@ Partial Public Class Form1
         pb.Maximum = Objekte.Text
         ListView2.Items.Clear()
         Dim Datein As Array = IO.Directory.GetFiles(ObjDir)
-        Dim SourceDat, Datname, DestDat As String
+        Dim SourceDat, DestDat As String
         Dim reader As XmlTextReader
         For Each SourceDat In Datein
             If Cancled = 1 Then Exit For
             ' The extension is lower-cased so that .DAT files also match.
             If IO.Path.GetExtension(SourceDat.ToLower) = ".dat" Then
                 DestDat = Application.StartupPath & "\Decoded\" & IO.Path.GetFileNameWithoutExtension(SourceDat) & ".dat"
-                Datname = IO.Path.GetFileNameWithoutExtension(SourceDat)
                 Dim xmlfile As String = IO.Path.GetFileNameWithoutExtension(SourceDat) & ".xml"
                 If IO.File.Exists(DestDat) Then IO.File.Delete(DestDat)
                 IO.File.Copy(SourceDat, DestDat)

@@ -21,7 +21,6 @@ Partial Public Class Form1
         Dim reader As System.Xml.XmlReader
         Dim DateinameGrafik As Integer
         Dim D As String
-        Dim count As Integer
         Dim count1 As Integer
         Dim capacity As Integer
         Dim Enumerator As IEnumerator
@@ -47,7 +46,7 @@ Partial Public Class Form1
                 While reader.MoveToNextAttribute
                     If reader.Name = "language" Then
                         If reader.Value = LID.Text Then
-                            ID.Text = reader.ReadString.ToString
+                            ID.Text = reader.ReadString
                         End If
                     End If
                 End While
@@ -75,7 +74,6 @@ Partial Public Class Form1
                         ItemG.SubItems.Add(ID2Beschreibung(Cargoid, Label24.Text))
                         ItemG.SubItems.Add(Cargonum)
                         ItemG.SubItems.Add(Cargocapacity)
-                        ItemG = Nothing
                     End If
                 End While
             End If
@@ -97,7 +95,7 @@ Partial Public Class Form1
                     If reader.Name = "name" Then
                         If reader.Value = "field_2" Then
                             If Locomotivetype = "1" Then
-                                Anir.Text = reader.ReadString.ToString
+                                Anir.Text = reader.ReadString
                                 ' This compares text, not numbers. One-character values "2" to "9"
                                 ' choose Satz125, and "0" or "1" choose Satz126.
                                 If Anir.Text >= "2" Then
@@ -109,12 +107,12 @@ Partial Public Class Form1
                         End If
                         If reader.Value = "field_5" Then
                             If Locomotivetype = "1" Then
-                                Tilt.Text = reader.ReadString.ToString
+                                Tilt.Text = reader.ReadString
                             End If
                         End If
                         If reader.Value = "field_1" Then
                             If Locomotivetype = "1" Then
-                                spirs.Text = reader.ReadString.ToString
+                                spirs.Text = reader.ReadString
                             End If
                         End If
                     End If
@@ -126,44 +124,44 @@ Partial Public Class Form1
                     If reader.Name = "name" Then
                         If reader.Value = "numdir" Then
                             If Locomotivetype = "1" Then
-                                Spir.Text = reader.ReadString.ToString
+                                Spir.Text = reader.ReadString
                             End If
                         End If
                         If reader.Value = "power" Then
-                            PS.Text = reader.ReadString.ToString
+                            PS.Text = reader.ReadString
                         End If
                         If reader.Value = "speed" Then
-                            Geschwindigkeit.Text = reader.ReadString.ToString
+                            Geschwindigkeit.Text = reader.ReadString
                         End If
                         If reader.Value = "weight" Then
-                            Gewicht.Text = reader.ReadString.ToString
+                            Gewicht.Text = reader.ReadString
                         End If
                         If reader.Value = "designed" Then
-                            Ab.Text = reader.ReadString.ToString
+                            Ab.Text = reader.ReadString
                         End If
                         If reader.Value = "obsolete" Then
-                            Bis.Text = reader.ReadString.ToString
+                            Bis.Text = reader.ReadString
                         End If
                         If reader.Value = "reliability" Then
-                            Zuverlässigkeit.Text = reader.ReadString.ToString
+                            Zuverlässigkeit.Text = reader.ReadString
                         End If
                         If reader.Value = "costind" Then
-                            Costind.Text = reader.ReadString.ToString
+                            Costind.Text = reader.ReadString
                         End If
                         If reader.Value = "costfact" Then
-                            Costfact.Text = reader.ReadString.ToString
+                            Costfact.Text = reader.ReadString
                         End If
 
                         If reader.Value = "runcostind" Then
-                            Runcostind.Text = reader.ReadString.ToString
+                            Runcostind.Text = reader.ReadString
                         End If
 
                         If reader.Value = "runcostfact" Then
-                            Runcostfact.Text = reader.ReadString.ToString
+                            Runcostfact.Text = reader.ReadString
                         End If
 
                         If reader.Value = "rackspeed" Then
-                            Rackspeed.Text = reader.ReadString.ToString
+                            Rackspeed.Text = reader.ReadString
                         End If
 
                     End If
@@ -176,7 +174,7 @@ Partial Public Class Form1
                 While reader.MoveToNextAttribute
                     If reader.Name = "name" Then
                         If reader.Value = "bit_1" Then
-                            If reader.ReadString.ToString = "1" Then
+                            If reader.ReadString = "1" Then
                                 With AD
                                     ' "1" + 1 is evaluated as a number, so the text becomes "2".
                                     .Text = .Text + 1
@@ -187,12 +185,12 @@ Partial Public Class Form1
 
                     If reader.Name = "name" Then
                         If reader.Value = "rackrail" Then
-                            rackrail.Text = reader.ReadString.ToString
+                            rackrail.Text = reader.ReadString
                         End If
                     End If
                     If reader.Name = "name" Then
                         If reader.Value = "cancouple" Then
-                            cc.Text = reader.ReadString.ToString
+                            cc.Text = reader.ReadString
                         End If
                     End If
 
@@ -215,7 +213,6 @@ Partial Public Class Form1
         Grafikpfad = ListView2.FocusedItem.SubItems(2).Text & Dateiname & "\"
 
         IML = System.IO.Directory.GetFiles(Grafikpfad)
-        count = 0
         ' Number of sprite slots to step through. Example: Anir 2, Spir 32, AD 1, Tilt 1 gives
         ' 2*32/1*1-1 = 63. With AD 2 it gives 31. "/" yields a Double that is rounded when stored,
         ' so 1*5/2*1-1 = 1.5 becomes 2.
@@ -297,7 +294,6 @@ Springe:    capacity = capacity + 1
         Dim reader As System.Xml.XmlReader
         Dim DateinameGrafik As Integer
         Dim D As String
-        Dim count As Integer
         Dim count1 As Integer
         Dim capacity As Integer
         Dim Enumerator As IEnumerator
@@ -322,7 +318,7 @@ Springe:    capacity = capacity + 1
                 While reader.MoveToNextAttribute
                     If reader.Name = "language" Then
                         If reader.Value = LID.Text Then
-                            ID.Text = reader.ReadString.ToString
+                            ID.Text = reader.ReadString
                         End If
                     End If
                 End While
@@ -347,7 +343,6 @@ Springe:    capacity = capacity + 1
                         ItemG.SubItems.Add(ID2Beschreibung(Cargoid, Label24.Text))
                         ItemG.SubItems.Add(Cargonum)
                         ItemG.SubItems.Add(Cargocapacity)
-                        ItemG = Nothing
                     End If
                 End While
             End If
@@ -369,12 +364,12 @@ Springe:    capacity = capacity + 1
                     If reader.Name = "name" Then
                         If reader.Value = "field_1" Then
                             If Locomotivetype = "1" Then
-                                spirs.Text = reader.ReadString.ToString
+                                spirs.Text = reader.ReadString
                             End If
                         End If
                         If reader.Value = "field_2" Then
                             If Locomotivetype = "1" Then
-                                Anir.Text = reader.ReadString.ToString
+                                Anir.Text = reader.ReadString
                                 ' This compares text, so only single characters "2" to "9" choose
                                 ' Satz125.
                                 If Anir.Text >= "2" Then
@@ -386,7 +381,7 @@ Springe:    capacity = capacity + 1
                         End If
                         If reader.Value = "field_5" Then
                             If Locomotivetype = "1" Then
-                                Tilt.Text = reader.ReadString.ToString
+                                Tilt.Text = reader.ReadString
                             End If
                         End If
                     End If
@@ -398,44 +393,44 @@ Springe:    capacity = capacity + 1
                     If reader.Name = "name" Then
                         If reader.Value = "numdir" Then
                             If Locomotivetype = "1" Then
-                                Spir.Text = reader.ReadString.ToString
+                                Spir.Text = reader.ReadString
                             End If
                         End If
                         If reader.Value = "power" Then
-                            PS.Text = reader.ReadString.ToString
+                            PS.Text = reader.ReadString
                         End If
                         If reader.Value = "speed" Then
-                            Geschwindigkeit.Text = reader.ReadString.ToString
+                            Geschwindigkeit.Text = reader.ReadString
                         End If
                         If reader.Value = "weight" Then
-                            Gewicht.Text = reader.ReadString.ToString
+                            Gewicht.Text = reader.ReadString
                         End If
                         If reader.Value = "designed" Then
-                            Ab.Text = reader.ReadString.ToString
+                            Ab.Text = reader.ReadString
                         End If
                         If reader.Value = "obsolete" Then
-                            Bis.Text = reader.ReadString.ToString
+                            Bis.Text = reader.ReadString
                         End If
                         If reader.Value = "reliability" Then
-                            Zuverlässigkeit.Text = reader.ReadString.ToString
+                            Zuverlässigkeit.Text = reader.ReadString
                         End If
                         If reader.Value = "costind" Then
-                            Costind.Text = reader.ReadString.ToString
+                            Costind.Text = reader.ReadString
                         End If
                         If reader.Value = "costfact" Then
-                            Costfact.Text = reader.ReadString.ToString
+                            Costfact.Text = reader.ReadString
                         End If
 
                         If reader.Value = "runcostind" Then
-                            Runcostind.Text = reader.ReadString.ToString
+                            Runcostind.Text = reader.ReadString
                         End If
 
                         If reader.Value = "runcostfact" Then
-                            Runcostfact.Text = reader.ReadString.ToString
+                            Runcostfact.Text = reader.ReadString
                         End If
 
                         If reader.Value = "rackspeed" Then
-                            Rackspeed.Text = reader.ReadString.ToString
+                            Rackspeed.Text = reader.ReadString
                         End If
 
                     End If
@@ -446,7 +441,7 @@ Springe:    capacity = capacity + 1
                 While reader.MoveToNextAttribute
                     If reader.Name = "name" Then
                         If reader.Value = "bit_1" Then
-                            If reader.ReadString.ToString = "1" Then
+                            If reader.ReadString = "1" Then
                                 With AD
                                     ' "1" + 1 is evaluated as a number, giving "2".
                                     .Text = .Text + 1
@@ -457,12 +452,12 @@ Springe:    capacity = capacity + 1
 
                     If reader.Name = "name" Then
                         If reader.Value = "rackrail" Then
-                            rackrail.Text = reader.ReadString.ToString
+                            rackrail.Text = reader.ReadString
                         End If
                     End If
                     If reader.Name = "name" Then
                         If reader.Value = "cancouple" Then
-                            cc.Text = reader.ReadString.ToString
+                            cc.Text = reader.ReadString
                         End If
                     End If
 
@@ -482,7 +477,6 @@ Springe:    capacity = capacity + 1
         Grafikpfad = ListView2.FocusedItem.SubItems(2).Text & Dateiname & "\"
 
         IML = System.IO.Directory.GetFiles(Grafikpfad)
-        count = 0
         ' Example: Anir 2, Spir 32, AD 2, Tilt 1 gives 2*32/2*1-1 = 31. Non-integer results are
         ' rounded when stored.
         count1 = Anir.Text * Spir.Text / (AD.Text) * Tilt.Text - 1
