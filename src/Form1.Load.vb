@@ -84,7 +84,7 @@ Partial Public Class Form1
         Else
             ' Satz104 is only filled by the language loop below, so here it holds whatever it had
             ' before that loop.
-            MsgBox("You are starting LocoGUI for the first time, please make required modifications in the settings!", 64, Satz104)
+            MsgBox("You are starting LocoGUI for the first time, please make required modifications in the settings!", MsgBoxStyle.Information, Satz104)
 
         End If
 

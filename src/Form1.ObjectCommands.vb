@@ -59,7 +59,7 @@ Partial Public Class Form1
                 ' cargo number, or 0 if there is none. Then one cargotype line with value 0 is
                 ' written per row with that number, using the row text as id. The source's closing
                 ' cargo line matches nothing here and is copied through.
-                If Mid(line_of_text, Z, 14) = "<cargo num=" & Chr(34) & "0" & Chr(34) Then
+                If Mid(line_of_text, Z, 14) = "<cargo num=" & ControlChars.Quote & "0" & ControlChars.Quote Then
                     NZ = "0"
                     For i As Integer = 0 To ListView7.Items.Count - 1
                         If ListView7.Items(i).SubItems(2).Text = "0" Then
@@ -67,16 +67,16 @@ Partial Public Class Form1
                             Exit For
                         End If
                     Next
-                    sw.WriteLine("<cargo num=" & Chr(34) & "0" & Chr(34) & " capacity=" & Chr(34) & NZ & Chr(34) & ">")
+                    sw.WriteLine("<cargo num=" & ControlChars.Quote & "0" & ControlChars.Quote & " capacity=" & ControlChars.Quote & NZ & ControlChars.Quote & ">")
                     Obsolet = "OK"
                     For i As Integer = 0 To ListView7.Items.Count - 1
                         If ListView7.Items(i).SubItems(2).Text = "0" Then
-                            sw.WriteLine("<cargotype id=" & Chr(34) & ListView7.Items(i).Text & Chr(34) & ">0</cargotype>")
+                            sw.WriteLine("<cargotype id=" & ControlChars.Quote & ListView7.Items(i).Text & ControlChars.Quote & ">0</cargotype>")
                         End If
                     Next
                     Exit For
                 End If
-                If Mid(line_of_text, Z, 14) = "<cargo num=" & Chr(34) & "1" & Chr(34) Then
+                If Mid(line_of_text, Z, 14) = "<cargo num=" & ControlChars.Quote & "1" & ControlChars.Quote Then
                     STD1 = "0"
                     For i As Integer = 0 To ListView7.Items.Count - 1
                         If ListView7.Items(i).SubItems(2).Text = "1" Then
@@ -84,16 +84,16 @@ Partial Public Class Form1
                             Exit For
                         End If
                     Next
-                    sw.WriteLine("<cargo num=" & Chr(34) & "1" & Chr(34) & " capacity=" & Chr(34) & STD1 & Chr(34) & ">")
+                    sw.WriteLine("<cargo num=" & ControlChars.Quote & "1" & ControlChars.Quote & " capacity=" & ControlChars.Quote & STD1 & ControlChars.Quote & ">")
                     Obsolet = "OK"
                     For i As Integer = 0 To ListView7.Items.Count - 1
                         If ListView7.Items(i).SubItems(2).Text = "1" Then
-                            sw.WriteLine("<cargotype id=" & Chr(34) & ListView7.Items(i).Text & Chr(34) & ">0</cargotype>")
+                            sw.WriteLine("<cargotype id=" & ControlChars.Quote & ListView7.Items(i).Text & ControlChars.Quote & ">0</cargotype>")
                         End If
                     Next
                     Exit For
                 End If
-                If Mid(line_of_text, Z, 14) = "<cargo num=" & Chr(34) & "2" & Chr(34) Then
+                If Mid(line_of_text, Z, 14) = "<cargo num=" & ControlChars.Quote & "2" & ControlChars.Quote Then
                     STD2 = "0"
                     For i As Integer = 0 To ListView7.Items.Count - 1
                         If ListView7.Items(i).SubItems(2).Text = "2" Then
@@ -101,17 +101,17 @@ Partial Public Class Form1
                             Exit For
                         End If
                     Next
-                    sw.WriteLine("<cargo num=" & Chr(34) & "2" & Chr(34) & " capacity=" & Chr(34) & STD2 & Chr(34) & ">")
+                    sw.WriteLine("<cargo num=" & ControlChars.Quote & "2" & ControlChars.Quote & " capacity=" & ControlChars.Quote & STD2 & ControlChars.Quote & ">")
                     Obsolet = "OK"
                     For i As Integer = 0 To ListView7.Items.Count - 1
                         If ListView7.Items(i).SubItems(2).Text = "2" Then
-                            sw.WriteLine("<cargotype id=" & Chr(34) & ListView7.Items(i).Text & Chr(34) & ">0</cargotype>")
+                            sw.WriteLine("<cargotype id=" & ControlChars.Quote & ListView7.Items(i).Text & ControlChars.Quote & ">0</cargotype>")
                         End If
                     Next
                     Exit For
                 End If
 
-                If Mid(line_of_text, Z, 14) = "<cargo num=" & Chr(34) & "3" & Chr(34) Then
+                If Mid(line_of_text, Z, 14) = "<cargo num=" & ControlChars.Quote & "3" & ControlChars.Quote Then
                     STD3 = "0"
                     For i As Integer = 0 To ListView7.Items.Count - 1
                         If ListView7.Items(i).SubItems(2).Text = "3" Then
@@ -119,11 +119,11 @@ Partial Public Class Form1
                             Exit For
                         End If
                     Next
-                    sw.WriteLine("<cargo num=" & Chr(34) & "3" & Chr(34) & " capacity=" & Chr(34) & STD3 & Chr(34) & ">")
+                    sw.WriteLine("<cargo num=" & ControlChars.Quote & "3" & ControlChars.Quote & " capacity=" & ControlChars.Quote & STD3 & ControlChars.Quote & ">")
                     Obsolet = "OK"
                     For i As Integer = 0 To ListView7.Items.Count - 1
                         If ListView7.Items(i).SubItems(2).Text = "3" Then
-                            sw.WriteLine("<cargotype id=" & Chr(34) & ListView7.Items(i).Text & Chr(34) & ">0</cargotype>")
+                            sw.WriteLine("<cargotype id=" & ControlChars.Quote & ListView7.Items(i).Text & ControlChars.Quote & ">0</cargotype>")
                         End If
                     Next
                     Exit For
@@ -135,14 +135,14 @@ Partial Public Class Form1
                 ' two-character code gives 34. Only codes of one or two characters fit these two
                 ' lengths.
                 If Len(LID.Text) = "1" Then
-                    If Mid(line_of_text, Z, 33) = "<description num=" & Chr(34) & "0" & Chr(34) & " language=" & Chr(34) & LID.Text & Chr(34) Then
-                        sw.WriteLine("<description num=" & Chr(34) & "0" & Chr(34) & " language=" & Chr(34) & LID.Text & Chr(34) & ">" & System.Security.SecurityElement.Escape(ID.Text) & "</description>")
+                    If Mid(line_of_text, Z, 33) = "<description num=" & ControlChars.Quote & "0" & ControlChars.Quote & " language=" & ControlChars.Quote & LID.Text & ControlChars.Quote Then
+                        sw.WriteLine("<description num=" & ControlChars.Quote & "0" & ControlChars.Quote & " language=" & ControlChars.Quote & LID.Text & ControlChars.Quote & ">" & System.Security.SecurityElement.Escape(ID.Text) & "</description>")
                         Obsolet = "OK"
                         Exit For
                     End If
                 Else
-                    If Mid(line_of_text, Z, 34) = "<description num=" & Chr(34) & "0" & Chr(34) & " language=" & Chr(34) & LID.Text & Chr(34) Then
-                        sw.WriteLine("<description num=" & Chr(34) & "0" & Chr(34) & " language=" & Chr(34) & LID.Text & Chr(34) & ">" & System.Security.SecurityElement.Escape(ID.Text) & "</description>")
+                    If Mid(line_of_text, Z, 34) = "<description num=" & ControlChars.Quote & "0" & ControlChars.Quote & " language=" & ControlChars.Quote & LID.Text & ControlChars.Quote Then
+                        sw.WriteLine("<description num=" & ControlChars.Quote & "0" & ControlChars.Quote & " language=" & ControlChars.Quote & LID.Text & ControlChars.Quote & ">" & System.Security.SecurityElement.Escape(ID.Text) & "</description>")
                         Obsolet = "OK"
                         Exit For
                     End If
@@ -153,73 +153,73 @@ Partial Public Class Form1
                 If Mid(line_of_text, Z, 5) = "power" Then
                     ' The size attribute is written as a fixed value per variable, not taken from
                     ' the source line.
-                    sw.WriteLine("<variable name=" & Chr(34) & "power" & Chr(34) & " size=" & Chr(34) & "2" & Chr(34) & ">" & PS.Text & "</variable>")
+                    sw.WriteLine("<variable name=" & ControlChars.Quote & "power" & ControlChars.Quote & " size=" & ControlChars.Quote & "2" & ControlChars.Quote & ">" & PS.Text & "</variable>")
                     Obsolet = "OK"
                     Exit For
                 End If
                 ' The quotes keep "rackspeed" from being taken as speed; rackspeed has its own
                 ' branch further down.
-                If Mid(line_of_text, Z, 7) = Chr(34) & "speed" & Chr(34) Then
-                    sw.WriteLine("<variable name=" & Chr(34) & "speed" & Chr(34) & " size=" & Chr(34) & "2" & Chr(34) & ">" & Geschwindigkeit.Text & "</variable>")
+                If Mid(line_of_text, Z, 7) = ControlChars.Quote & "speed" & ControlChars.Quote Then
+                    sw.WriteLine("<variable name=" & ControlChars.Quote & "speed" & ControlChars.Quote & " size=" & ControlChars.Quote & "2" & ControlChars.Quote & ">" & Geschwindigkeit.Text & "</variable>")
                     Obsolet = "OK"
                     Exit For
                 End If
                 If Mid(line_of_text, Z, 6) = "weight" Then
-                    sw.WriteLine("<variable name=" & Chr(34) & "weight" & Chr(34) & " size=" & Chr(34) & "2" & Chr(34) & ">" & Gewicht.Text & "</variable>")
+                    sw.WriteLine("<variable name=" & ControlChars.Quote & "weight" & ControlChars.Quote & " size=" & ControlChars.Quote & "2" & ControlChars.Quote & ">" & Gewicht.Text & "</variable>")
                     Obsolet = "OK"
                     Exit For
                 End If
                 If Mid(line_of_text, Z, 11) = "reliability" Then
-                    sw.WriteLine("<variable name=" & Chr(34) & "reliability" & Chr(34) & " size=" & Chr(34) & "1" & Chr(34) & ">" & Zuverlässigkeit.Text & "</variable>")
+                    sw.WriteLine("<variable name=" & ControlChars.Quote & "reliability" & ControlChars.Quote & " size=" & ControlChars.Quote & "1" & ControlChars.Quote & ">" & Zuverlässigkeit.Text & "</variable>")
                     Obsolet = "OK"
                     Exit For
                 End If
                 If Mid(line_of_text, Z, 8) = "designed" Then
-                    sw.WriteLine("<variable name=" & Chr(34) & "designed" & Chr(34) & " size=" & Chr(34) & "2" & Chr(34) & ">" & Ab.Text & "</variable>")
+                    sw.WriteLine("<variable name=" & ControlChars.Quote & "designed" & ControlChars.Quote & " size=" & ControlChars.Quote & "2" & ControlChars.Quote & ">" & Ab.Text & "</variable>")
                     Obsolet = "OK"
                     Exit For
                 End If
                 If Mid(line_of_text, Z, 8) = "obsolete" Then
-                    sw.WriteLine("<variable name=" & Chr(34) & "obsolete" & Chr(34) & " size=" & Chr(34) & "2" & Chr(34) & ">" & Bis.Text & "</variable>")
+                    sw.WriteLine("<variable name=" & ControlChars.Quote & "obsolete" & ControlChars.Quote & " size=" & ControlChars.Quote & "2" & ControlChars.Quote & ">" & Bis.Text & "</variable>")
                     Obsolet = "OK"
                     Exit For
                 End If
                 ' The quotes matter here too: "runcostind" contains costind, and without them this
                 ' branch would rewrite that line as costind.
-                If Mid(line_of_text, Z, 9) = Chr(34) & "costind" & Chr(34) Then
-                    sw.WriteLine("<variable name=" & Chr(34) & "costind" & Chr(34) & " size=" & Chr(34) & "1" & Chr(34) & ">" & Costind.Text & "</variable>")
+                If Mid(line_of_text, Z, 9) = ControlChars.Quote & "costind" & ControlChars.Quote Then
+                    sw.WriteLine("<variable name=" & ControlChars.Quote & "costind" & ControlChars.Quote & " size=" & ControlChars.Quote & "1" & ControlChars.Quote & ">" & Costind.Text & "</variable>")
                     Obsolet = "OK"
                     Exit For
                 End If
                 ' The quotes around the name keep this branch from firing on "runcostfact", which
                 ' only the unquoted check further down should catch.
-                If Mid(line_of_text, Z, 10) = Chr(34) & "costfact" & Chr(34) Then
-                    sw.WriteLine("<variable name=" & Chr(34) & "costfact" & Chr(34) & " size=" & Chr(34) & "2" & Chr(34) & ">" & Costfact.Text & "</variable>")
+                If Mid(line_of_text, Z, 10) = ControlChars.Quote & "costfact" & ControlChars.Quote Then
+                    sw.WriteLine("<variable name=" & ControlChars.Quote & "costfact" & ControlChars.Quote & " size=" & ControlChars.Quote & "2" & ControlChars.Quote & ">" & Costfact.Text & "</variable>")
                     Obsolet = "OK"
                     Exit For
                 End If
                 If Mid(line_of_text, Z, 10) = "runcostind" Then
-                    sw.WriteLine("<variable name=" & Chr(34) & "runcostind" & Chr(34) & " size=" & Chr(34) & "1" & Chr(34) & ">" & Runcostind.Text & "</variable>")
+                    sw.WriteLine("<variable name=" & ControlChars.Quote & "runcostind" & ControlChars.Quote & " size=" & ControlChars.Quote & "1" & ControlChars.Quote & ">" & Runcostind.Text & "</variable>")
                     Obsolet = "OK"
                     Exit For
                 End If
                 If Mid(line_of_text, Z, 11) = "runcostfact" Then
-                    sw.WriteLine("<variable name=" & Chr(34) & "runcostfact" & Chr(34) & " size=" & Chr(34) & "2" & Chr(34) & ">" & Runcostfact.Text & "</variable>")
+                    sw.WriteLine("<variable name=" & ControlChars.Quote & "runcostfact" & ControlChars.Quote & " size=" & ControlChars.Quote & "2" & ControlChars.Quote & ">" & Runcostfact.Text & "</variable>")
                     Obsolet = "OK"
                     Exit For
                 End If
                 If Mid(line_of_text, Z, 9) = "rackspeed" Then
-                    sw.WriteLine("<variable name=" & Chr(34) & "rackspeed" & Chr(34) & " size=" & Chr(34) & "2" & Chr(34) & ">" & Rackspeed.Text & "</variable>")
+                    sw.WriteLine("<variable name=" & ControlChars.Quote & "rackspeed" & ControlChars.Quote & " size=" & ControlChars.Quote & "2" & ControlChars.Quote & ">" & Rackspeed.Text & "</variable>")
                     Obsolet = "OK"
                     Exit For
                 End If
                 If Mid(line_of_text, Z, 8) = "rackrail" Then
-                    sw.WriteLine("<bit name=" & Chr(34) & "rackrail" & Chr(34) & ">" & rackrail.Text & "</bit>")
+                    sw.WriteLine("<bit name=" & ControlChars.Quote & "rackrail" & ControlChars.Quote & ">" & rackrail.Text & "</bit>")
                     Obsolet = "OK"
                     Exit For
                 End If
                 If Mid(line_of_text, Z, 9) = "cancouple" Then
-                    sw.WriteLine("<bit name=" & Chr(34) & "cancouple" & Chr(34) & ">" & cc.Text & "</bit>")
+                    sw.WriteLine("<bit name=" & ControlChars.Quote & "cancouple" & ControlChars.Quote & ">" & cc.Text & "</bit>")
                     Obsolet = "OK"
                     Exit For
                 End If
@@ -310,7 +310,7 @@ fehler:
                 ' be read as if it were fresh.
                 If File.Exists(Application.StartupPath & "\Decoded\" & Filename4) Then File.Delete(Application.StartupPath & "\Decoded\" & Filename4)
 
-                Rückgabe = Chr(34) + Rückgabe + Chr(34)
+                Rückgabe = ControlChars.Quote + Rückgabe + ControlChars.Quote
                 ' Wait=True blocks until locotool exits, so the XML it writes into Decoded exists
                 ' before it is read below. The path is quoted so names with spaces reach the tool
                 ' as one argument.
