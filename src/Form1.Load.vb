@@ -12,7 +12,7 @@ Partial Public Class Form1
         On Error Resume Next
         'Setting everything up
 
-        Dim Kodieren As String = 0
+        Dim XMLLesen As String = 0
         Dim Lang As String = "English" ' Setting the default language
 
         ' Only one column width is set here, before the options check, so it applies even on a
@@ -22,23 +22,23 @@ Partial Public Class Form1
         If File.Exists("options.dat") Then
             'Reading the options.dat file
             Dim fsoptions As FileStream = New FileStream("options.dat", FileMode.Open)
-            Dim swoptions As StreamReader = New StreamReader(fsoptions)
+            Dim sroptions As StreamReader = New StreamReader(fsoptions)
 
             ' options.dat is read purely by line order: tool path, object data folder, image flag,
             ' transparency flag, decode-at-start flag, language name. Whatever writes the file
             ' must keep this order.
-            LocoTool.Text = swoptions.ReadLine
-            ObjData.Text = swoptions.ReadLine
+            LocoTool.Text = sroptions.ReadLine
+            ObjData.Text = sroptions.ReadLine
 
-            Dim Imageset As String = swoptions.ReadLine
-            Dim TransparantSet As String = swoptions.ReadLine
+            Dim Imageset As String = sroptions.ReadLine
+            Dim TransparantSet As String = sroptions.ReadLine
 
             ' Only the exact text "1" starts the XML description scan further down.
-            Kodieren = swoptions.ReadLine
+            XMLLesen = sroptions.ReadLine
 
             ' Picks the file Language\<Lang>.lng. Without options.dat it stays "English".
-            Lang = swoptions.ReadLine
-            swoptions.Close()
+            Lang = sroptions.ReadLine
+            sroptions.Close()
             fsoptions.Close()
 
             'Setting options for image and transparancy
@@ -91,11 +91,11 @@ Partial Public Class Form1
         'Language module starts here and will open the settings from the option file.
 
         Dim fs As FileStream = New FileStream(Application.StartupPath & "\Language\" & Lang & ".lng", FileMode.Open)
-        Dim sw As StreamReader = New StreamReader(fs)
+        Dim sr As StreamReader = New StreamReader(fs)
 
         Dim s As String
-        Do While sw IsNot Nothing AndAlso sw.Peek <> -1
-            s = sw.ReadLine
+        Do While sr IsNot Nothing AndAlso sr.Peek <> -1
+            s = sr.ReadLine
             ' Each line is a key padded to three characters, one separator character, then the
             ' text from column 5. For example, "7   Extra" gives key "7  " and text "Extra".
             ' Unknown keys are ignored, and a repeated key overwrites the earlier text.
@@ -366,21 +366,21 @@ Partial Public Class Form1
             End Select
 
         Loop
-        sw.Close()
+        sr.Close()
         fs.Close()
 
         'End of the language module.
 
 
         'Decoding Part
-        If Kodieren = "1" Then
+        If XMLLesen = "1" Then
 
             'Decoding starts here.
             Cancled = 0
             ToolStripStatusLabel3.Text = Satz112
             ' Declared once for the whole scan and changed only when an object element's class
             ' attribute is read, so the value carries from one element, and one file, to the next.
-            Dim test As String = "Nein"
+            Dim Schienentest As String = "Nein"
             pb.Value = 0
             ' The maximum is the number of .dat files, while the bar advances once per .xml file.
             pb.Maximum = Objekte.Text
@@ -403,14 +403,14 @@ Partial Public Class Form1
                                         ' The class attribute is compared as exact text, so "0X97"
                                         ' does not match.
                                         If .Value = "0x97" Then
-                                            test = "Ja"
+                                            Schienentest = "Ja"
                                         Else
-                                            test = "Nein"
+                                            Schienentest = "Nein"
                                         End If
                                     End If
                                 Loop
                             End If
-                            If test = "Ja" Then
+                            If Schienentest = "Ja" Then
                                 If .Name = "description" Then
                                     Do While .MoveToNextAttribute
 

@@ -12,7 +12,7 @@ Partial Public Class Form1
         On Error GoTo fehler
 
         Dim Z, LZ As Integer
-        Dim NZ, Obsolet, STD1, STD2, STD3, Path2 As String
+        Dim NZ, Ersetzt, STD1, STD2, STD3, Path2 As String
 
         Dim line_of_text As String
         Dim fs As FileStream
@@ -21,20 +21,20 @@ Partial Public Class Form1
         Dim sr As StreamReader
         Dim sw As StreamWriter
 
-        Dim Satz, Satz1 As String
+        Dim XMLDatei, Objektname As String
 
         ' Column 2 holds the directory, ending in a backslash, and column 1 the file name, so
         ' joining them gives the full path.
-        Satz = ListView2.FocusedItem.SubItems(2).Text & ListView2.FocusedItem.SubItems(1).Text
-        Satz1 = Path.GetFileNameWithoutExtension(ListView2.FocusedItem.SubItems(2).Text & ListView2.FocusedItem.SubItems(1).Text)
-        Path2 = ListView2.FocusedItem.SubItems(2).Text & Satz1 & ".bak"
-        ' Here Obsolet means the current line was already replaced. While it is "Nein" the source
+        XMLDatei = ListView2.FocusedItem.SubItems(2).Text & ListView2.FocusedItem.SubItems(1).Text
+        Objektname = Path.GetFileNameWithoutExtension(ListView2.FocusedItem.SubItems(2).Text & ListView2.FocusedItem.SubItems(1).Text)
+        Path2 = ListView2.FocusedItem.SubItems(2).Text & Objektname & ".bak"
+        ' Ersetzt tells that the current line was already replaced. While it is "Nein" the source
         ' line is copied unchanged, and it is reset after every line.
-        Obsolet = "Nein"
+        Ersetzt = "Nein"
 
 
         fs = New FileStream(Path2, FileMode.Create)
-        fs2 = New FileStream(Satz, FileMode.Open)
+        fs2 = New FileStream(XMLDatei, FileMode.Open)
 
 
         sw = New StreamWriter(fs)
@@ -53,7 +53,7 @@ Partial Public Class Form1
                 ' below write a fresh set of cargotype lines from ListView7 under each cargo
                 ' header.
                 If Mid(line_of_text, Z, 10) = "<cargotype" Then
-                    Obsolet = "OK"
+                    Ersetzt = "OK"
                 End If
                 ' The capacity comes from the first ListView7 row whose third column equals the
                 ' cargo number, or 0 if there is none. Then one cargotype line with value 0 is
@@ -68,7 +68,7 @@ Partial Public Class Form1
                         End If
                     Next
                     sw.WriteLine("<cargo num=" & ControlChars.Quote & "0" & ControlChars.Quote & " capacity=" & ControlChars.Quote & NZ & ControlChars.Quote & ">")
-                    Obsolet = "OK"
+                    Ersetzt = "OK"
                     For i As Integer = 0 To ListView7.Items.Count - 1
                         If ListView7.Items(i).SubItems(2).Text = "0" Then
                             sw.WriteLine("<cargotype id=" & ControlChars.Quote & ListView7.Items(i).Text & ControlChars.Quote & ">0</cargotype>")
@@ -85,7 +85,7 @@ Partial Public Class Form1
                         End If
                     Next
                     sw.WriteLine("<cargo num=" & ControlChars.Quote & "1" & ControlChars.Quote & " capacity=" & ControlChars.Quote & STD1 & ControlChars.Quote & ">")
-                    Obsolet = "OK"
+                    Ersetzt = "OK"
                     For i As Integer = 0 To ListView7.Items.Count - 1
                         If ListView7.Items(i).SubItems(2).Text = "1" Then
                             sw.WriteLine("<cargotype id=" & ControlChars.Quote & ListView7.Items(i).Text & ControlChars.Quote & ">0</cargotype>")
@@ -102,7 +102,7 @@ Partial Public Class Form1
                         End If
                     Next
                     sw.WriteLine("<cargo num=" & ControlChars.Quote & "2" & ControlChars.Quote & " capacity=" & ControlChars.Quote & STD2 & ControlChars.Quote & ">")
-                    Obsolet = "OK"
+                    Ersetzt = "OK"
                     For i As Integer = 0 To ListView7.Items.Count - 1
                         If ListView7.Items(i).SubItems(2).Text = "2" Then
                             sw.WriteLine("<cargotype id=" & ControlChars.Quote & ListView7.Items(i).Text & ControlChars.Quote & ">0</cargotype>")
@@ -120,7 +120,7 @@ Partial Public Class Form1
                         End If
                     Next
                     sw.WriteLine("<cargo num=" & ControlChars.Quote & "3" & ControlChars.Quote & " capacity=" & ControlChars.Quote & STD3 & ControlChars.Quote & ">")
-                    Obsolet = "OK"
+                    Ersetzt = "OK"
                     For i As Integer = 0 To ListView7.Items.Count - 1
                         If ListView7.Items(i).SubItems(2).Text = "3" Then
                             sw.WriteLine("<cargotype id=" & ControlChars.Quote & ListView7.Items(i).Text & ControlChars.Quote & ">0</cargotype>")
@@ -137,13 +137,13 @@ Partial Public Class Form1
                 If Len(LID.Text) = "1" Then
                     If Mid(line_of_text, Z, 33) = "<description num=" & ControlChars.Quote & "0" & ControlChars.Quote & " language=" & ControlChars.Quote & LID.Text & ControlChars.Quote Then
                         sw.WriteLine("<description num=" & ControlChars.Quote & "0" & ControlChars.Quote & " language=" & ControlChars.Quote & LID.Text & ControlChars.Quote & ">" & System.Security.SecurityElement.Escape(ID.Text) & "</description>")
-                        Obsolet = "OK"
+                        Ersetzt = "OK"
                         Exit For
                     End If
                 Else
                     If Mid(line_of_text, Z, 34) = "<description num=" & ControlChars.Quote & "0" & ControlChars.Quote & " language=" & ControlChars.Quote & LID.Text & ControlChars.Quote Then
                         sw.WriteLine("<description num=" & ControlChars.Quote & "0" & ControlChars.Quote & " language=" & ControlChars.Quote & LID.Text & ControlChars.Quote & ">" & System.Security.SecurityElement.Escape(ID.Text) & "</description>")
-                        Obsolet = "OK"
+                        Ersetzt = "OK"
                         Exit For
                     End If
                 End If
@@ -154,83 +154,83 @@ Partial Public Class Form1
                     ' The size attribute is written as a fixed value per variable, not taken from
                     ' the source line.
                     sw.WriteLine("<variable name=" & ControlChars.Quote & "power" & ControlChars.Quote & " size=" & ControlChars.Quote & "2" & ControlChars.Quote & ">" & PS.Text & "</variable>")
-                    Obsolet = "OK"
+                    Ersetzt = "OK"
                     Exit For
                 End If
                 ' The quotes keep "rackspeed" from being taken as speed; rackspeed has its own
                 ' branch further down.
                 If Mid(line_of_text, Z, 7) = ControlChars.Quote & "speed" & ControlChars.Quote Then
                     sw.WriteLine("<variable name=" & ControlChars.Quote & "speed" & ControlChars.Quote & " size=" & ControlChars.Quote & "2" & ControlChars.Quote & ">" & Geschwindigkeit.Text & "</variable>")
-                    Obsolet = "OK"
+                    Ersetzt = "OK"
                     Exit For
                 End If
                 If Mid(line_of_text, Z, 6) = "weight" Then
                     sw.WriteLine("<variable name=" & ControlChars.Quote & "weight" & ControlChars.Quote & " size=" & ControlChars.Quote & "2" & ControlChars.Quote & ">" & Gewicht.Text & "</variable>")
-                    Obsolet = "OK"
+                    Ersetzt = "OK"
                     Exit For
                 End If
                 If Mid(line_of_text, Z, 11) = "reliability" Then
                     sw.WriteLine("<variable name=" & ControlChars.Quote & "reliability" & ControlChars.Quote & " size=" & ControlChars.Quote & "1" & ControlChars.Quote & ">" & Zuverlässigkeit.Text & "</variable>")
-                    Obsolet = "OK"
+                    Ersetzt = "OK"
                     Exit For
                 End If
                 If Mid(line_of_text, Z, 8) = "designed" Then
                     sw.WriteLine("<variable name=" & ControlChars.Quote & "designed" & ControlChars.Quote & " size=" & ControlChars.Quote & "2" & ControlChars.Quote & ">" & Ab.Text & "</variable>")
-                    Obsolet = "OK"
+                    Ersetzt = "OK"
                     Exit For
                 End If
                 If Mid(line_of_text, Z, 8) = "obsolete" Then
                     sw.WriteLine("<variable name=" & ControlChars.Quote & "obsolete" & ControlChars.Quote & " size=" & ControlChars.Quote & "2" & ControlChars.Quote & ">" & Bis.Text & "</variable>")
-                    Obsolet = "OK"
+                    Ersetzt = "OK"
                     Exit For
                 End If
                 ' The quotes matter here too: "runcostind" contains costind, and without them this
                 ' branch would rewrite that line as costind.
                 If Mid(line_of_text, Z, 9) = ControlChars.Quote & "costind" & ControlChars.Quote Then
                     sw.WriteLine("<variable name=" & ControlChars.Quote & "costind" & ControlChars.Quote & " size=" & ControlChars.Quote & "1" & ControlChars.Quote & ">" & Costind.Text & "</variable>")
-                    Obsolet = "OK"
+                    Ersetzt = "OK"
                     Exit For
                 End If
                 ' The quotes around the name keep this branch from firing on "runcostfact", which
                 ' only the unquoted check further down should catch.
                 If Mid(line_of_text, Z, 10) = ControlChars.Quote & "costfact" & ControlChars.Quote Then
                     sw.WriteLine("<variable name=" & ControlChars.Quote & "costfact" & ControlChars.Quote & " size=" & ControlChars.Quote & "2" & ControlChars.Quote & ">" & Costfact.Text & "</variable>")
-                    Obsolet = "OK"
+                    Ersetzt = "OK"
                     Exit For
                 End If
                 If Mid(line_of_text, Z, 10) = "runcostind" Then
                     sw.WriteLine("<variable name=" & ControlChars.Quote & "runcostind" & ControlChars.Quote & " size=" & ControlChars.Quote & "1" & ControlChars.Quote & ">" & Runcostind.Text & "</variable>")
-                    Obsolet = "OK"
+                    Ersetzt = "OK"
                     Exit For
                 End If
                 If Mid(line_of_text, Z, 11) = "runcostfact" Then
                     sw.WriteLine("<variable name=" & ControlChars.Quote & "runcostfact" & ControlChars.Quote & " size=" & ControlChars.Quote & "2" & ControlChars.Quote & ">" & Runcostfact.Text & "</variable>")
-                    Obsolet = "OK"
+                    Ersetzt = "OK"
                     Exit For
                 End If
                 If Mid(line_of_text, Z, 9) = "rackspeed" Then
                     sw.WriteLine("<variable name=" & ControlChars.Quote & "rackspeed" & ControlChars.Quote & " size=" & ControlChars.Quote & "2" & ControlChars.Quote & ">" & Rackspeed.Text & "</variable>")
-                    Obsolet = "OK"
+                    Ersetzt = "OK"
                     Exit For
                 End If
                 If Mid(line_of_text, Z, 8) = "rackrail" Then
                     sw.WriteLine("<bit name=" & ControlChars.Quote & "rackrail" & ControlChars.Quote & ">" & rackrail.Text & "</bit>")
-                    Obsolet = "OK"
+                    Ersetzt = "OK"
                     Exit For
                 End If
                 If Mid(line_of_text, Z, 9) = "cancouple" Then
                     sw.WriteLine("<bit name=" & ControlChars.Quote & "cancouple" & ControlChars.Quote & ">" & cc.Text & "</bit>")
-                    Obsolet = "OK"
+                    Ersetzt = "OK"
                     Exit For
                 End If
 
             Next Z
 
-            If Obsolet <> "OK" Then
+            If Ersetzt <> "OK" Then
                 sw.WriteLine(line_of_text)
             End If
 
-            Obsolet = "Nein"
+            Ersetzt = "Nein"
 
         Loop
         ' Both streams are closed before the original is deleted, so the file handles are
@@ -241,8 +241,8 @@ Partial Public Class Form1
         fs.Close()
         fs2.Close()
 
-        File.Delete(Satz)
-        File.Move(Path2, ListView2.FocusedItem.SubItems(2).Text & Satz1 & ".xml")
+        File.Delete(XMLDatei)
+        File.Move(Path2, ListView2.FocusedItem.SubItems(2).Text & Objektname & ".xml")
         ListView4.Items.Add(Satz107)
         Exit Sub
 ' Any error in the rewrite lands here: only the failure message is added to the log list, and
@@ -281,11 +281,11 @@ fehler:
         Cancled = 0
         ToolStripStatusLabel3.Text = Satz109
 
-        Dim datei, Rückgabe, Filename4 As String
-        ' Here Obsolet marks whether the current object element has class 0x97; only then are its
+        Dim datei, DatKopie, Filename4 As String
+        ' Schienentest marks whether the current object element has class 0x97; only then are its
         ' descriptions listed. It is declared outside the file loop, so it carries over from file
         ' to file until the next object element resets it.
-        Dim Obsolet As String = "Nein"
+        Dim Schienentest As String = "Nein"
         pb.Value = 0
         pb.Maximum = Objekte.Text
         ListView2.Items.Clear()
@@ -297,24 +297,24 @@ fehler:
             ' files.
             If Cancled = 1 Then Exit For
             If Path.GetExtension(datei.ToLower) = ".dat" Then
-                Rückgabe = Application.StartupPath & "\Decoded\" & Path.GetFileNameWithoutExtension(datei) & ".dat"
+                DatKopie = Application.StartupPath & "\Decoded\" & Path.GetFileNameWithoutExtension(datei) & ".dat"
                 Filename4 = Path.GetFileNameWithoutExtension(datei) & ".xml"
 
 
                 ' The copy goes into Decoded because the XML read afterwards is expected next to
                 ' the converter's input.
-                If File.Exists(Rückgabe) Then File.Delete(Rückgabe)
-                File.Copy(datei, Rückgabe)
+                If File.Exists(DatKopie) Then File.Delete(DatKopie)
+                File.Copy(datei, DatKopie)
 
                 ' The old XML is removed first so that a failed conversion leaves no stale file to
                 ' be read as if it were fresh.
                 If File.Exists(Application.StartupPath & "\Decoded\" & Filename4) Then File.Delete(Application.StartupPath & "\Decoded\" & Filename4)
 
-                Rückgabe = ControlChars.Quote + Rückgabe + ControlChars.Quote
+                DatKopie = ControlChars.Quote + DatKopie + ControlChars.Quote
                 ' Wait=True blocks until locotool exits, so the XML it writes into Decoded exists
                 ' before it is read below. The path is quoted so names with spaces reach the tool
                 ' as one argument.
-                Shell(LocoTool.Text & "locotool.exe " & Rückgabe, AppWinStyle.NormalFocus, True)
+                Shell(LocoTool.Text & "locotool.exe " & DatKopie, AppWinStyle.NormalFocus, True)
 
                 Dim reader = New XmlTextReader(Application.StartupPath & "\Decoded\" & Filename4)
                 reader.XmlResolver = Nothing
@@ -325,15 +325,15 @@ fehler:
                             Do While .MoveToNextAttribute
                                 If .Name = "class" Then
                                     If .Value = "0x97" Then
-                                        Obsolet = "Ja"
+                                        Schienentest = "Ja"
                                     Else
-                                        Obsolet = "Nein"
+                                        Schienentest = "Nein"
                                     End If
                                 End If
                             Loop
                         End If
 
-                        If Obsolet = "Ja" Then
+                        If Schienentest = "Ja" Then
                             If .Name = "description" Then
                                 Do While .MoveToNextAttribute
                                     ' Only descriptions with language 3 become list entries. The
@@ -380,7 +380,7 @@ fehler:
         ToolStripStatusLabel3.Text = Satz112
         Dim dateien As Array
         Dim file As String
-        Dim Obsolet As String = "Nein"
+        Dim Schienentest As String = "Nein"
         pb.Value = 0
         pb.Maximum = Objekte.Text
         ListView2.Items.Clear()
@@ -400,15 +400,15 @@ fehler:
                             Do While .MoveToNextAttribute
                                 If .Name = "class" Then
                                     If .Value = "0x97" Then
-                                        Obsolet = "Ja"
+                                        Schienentest = "Ja"
                                     Else
-                                        Obsolet = "Nein"
+                                        Schienentest = "Nein"
                                     End If
                                 End If
                             Loop
                         End If
 
-                        If Obsolet = "Ja" Then
+                        If Schienentest = "Ja" Then
                             If .Name = "description" Then
                                 Do While .MoveToNextAttribute
                                     If .Name = "language" Then
@@ -571,7 +571,7 @@ fehler:
 
         ToolStripStatusLabel3.Text = Satz112
 
-        Dim Obsolet As String = "Nein"
+        Dim Schienentest As String = "Nein"
         pb.Value = 0
         pb.Maximum = Objekte.Text
 
@@ -593,15 +593,15 @@ fehler:
                             Do While .MoveToNextAttribute
                                 If .Name = "class" Then
                                     If .Value = "0x97" Then
-                                        Obsolet = "Ja"
+                                        Schienentest = "Ja"
                                     Else
-                                        Obsolet = "Nein"
+                                        Schienentest = "Nein"
                                     End If
                                 End If
                             Loop
                         End If
 
-                        If Obsolet = "Ja" Then
+                        If Schienentest = "Ja" Then
                             If .Name = "description" Then
                                 Do While .MoveToNextAttribute
                                     If .Name = "language" Then
@@ -641,7 +641,7 @@ fehler:
         On Error Resume Next
         Cancled = 0
         ToolStripStatusLabel3.Text = Satz112
-        Dim Obsolet As String = "Nein"
+        Dim Schienentest As String = "Nein"
 
         Dim reader = New XmlTextReader(ofd.FileName)
         reader.XmlResolver = Nothing
@@ -652,15 +652,15 @@ fehler:
                     Do While .MoveToNextAttribute
                         If .Name = "class" Then
                             If .Value = "0x97" Then
-                                Obsolet = "Ja"
+                                Schienentest = "Ja"
                             Else
-                                Obsolet = "Nein"
+                                Schienentest = "Nein"
                             End If
                         End If
                     Loop
                 End If
 
-                If Obsolet = "Ja" Then
+                If Schienentest = "Ja" Then
                     If .Name = "description" Then
                         Do While .MoveToNextAttribute
                             If .Name = "language" Then

@@ -171,40 +171,40 @@ Partial Public Class Form1
         ' The number of sprite files to scan is Anir times Spir, divided by AD, times Tilt, minus
         ' one. For example, Anir 2, Spir 32, AD 1 and Tilt 1 give 63, and AD 2 halves that to 31.
         ' The texts are converted to numbers by late binding, and CInt rounds the result.
-        Dim TempImageSuite As Integer = CInt(Anir.Text * Spir.Text / AD.Text * Tilt.Text - 1)
-        Dim tmpi As Integer = 0
-        Dim l As Integer = 0
+        Dim Grafikanzahl As Integer = CInt(Anir.Text * Spir.Text / AD.Text * Tilt.Text - 1)
+        Dim Dateinummer As Integer = 0
+        Dim DateinameGrafik As Integer = 0
         ListView5.Items.Clear()
-        ' tmpi counts every file and l is the index of the next file to show, so only every first,
-        ' second, third or fourth file is listed, as set by the step. For example, Anir 2 lists
-        ' files 0, 2, 4 and so on until l reaches TempImageSuite.
+        ' Dateinummer counts every file and DateinameGrafik is the index of the next file to show,
+        ' so only every first, second, third or fourth file is listed, as set by the step. For
+        ' example, Anir 2 lists files 0, 2, 4 and so on until DateinameGrafik reaches Grafikanzahl.
         For Each objthing As String In IML
-            If tmpi = l Then
-                ' If Anir is 1 and Tilt is neither 1 nor 3, or Anir is not 1, 2 or 4, l never
-                ' moves and no image is listed.
+            If Dateinummer = DateinameGrafik Then
+                ' If Anir is 1 and Tilt is neither 1 nor 3, or Anir is not 1, 2 or 4, DateinameGrafik
+                ' never moves and no image is listed.
                 Select Case Anir.Text
                     Case "1"
                         Select Case Tilt.Text
                             Case "1"
                                 ListView5.Items.Add(objthing)
-                                l += 1
-                                If l >= TempImageSuite Then Exit For
+                                DateinameGrafik += 1
+                                If DateinameGrafik >= Grafikanzahl Then Exit For
                             Case "3"
                                 ListView5.Items.Add(objthing)
-                                l += 3
-                                If l >= TempImageSuite Then Exit For
+                                DateinameGrafik += 3
+                                If DateinameGrafik >= Grafikanzahl Then Exit For
                         End Select
                     Case "2"
                         ListView5.Items.Add(objthing)
-                        l += 2
-                        If l >= TempImageSuite Then Exit For
+                        DateinameGrafik += 2
+                        If DateinameGrafik >= Grafikanzahl Then Exit For
                     Case "4"
                         ListView5.Items.Add(objthing)
-                        l += 4
-                        If l >= TempImageSuite Then Exit For
+                        DateinameGrafik += 4
+                        If DateinameGrafik >= Grafikanzahl Then Exit For
                 End Select
             End If
-            tmpi += 1
+            Dateinummer += 1
         Next
         ' anzi is the last index, or -1 when no image was listed.
         anzi = ListView5.Items.Count - 1
@@ -370,35 +370,35 @@ Partial Public Class Form1
 
         Dim IMLpath As String = ListView3.FocusedItem.SubItems(2).Text & Dateiname & "\"
         IML = IO.Directory.GetFiles(IMLpath)
-        Dim TempImageSuite As Integer = CInt(Anir.Text * Spir.Text / AD.Text * Tilt.Text - 1)
-        Dim tmpi As Integer = 0
-        Dim l As Integer = 0
+        Dim Grafikanzahl As Integer = CInt(Anir.Text * Spir.Text / AD.Text * Tilt.Text - 1)
+        Dim Dateinummer As Integer = 0
+        Dim DateinameGrafik As Integer = 0
         ListView5.Items.Clear()
         For Each objthing As String In IML
-            If tmpi = l Then
+            If Dateinummer = DateinameGrafik Then
                 Select Case Anir.Text
                     Case "1"
                         Select Case Tilt.Text
                             Case "1"
                                 ListView5.Items.Add(objthing)
-                                l += 1
-                                If l >= TempImageSuite Then Exit For
+                                DateinameGrafik += 1
+                                If DateinameGrafik >= Grafikanzahl Then Exit For
                             Case "3"
                                 ListView5.Items.Add(objthing)
-                                l += 3
-                                If l >= TempImageSuite Then Exit For
+                                DateinameGrafik += 3
+                                If DateinameGrafik >= Grafikanzahl Then Exit For
                         End Select
                     Case "2"
                         ListView5.Items.Add(objthing)
-                        l += 2
-                        If l >= TempImageSuite Then Exit For
+                        DateinameGrafik += 2
+                        If DateinameGrafik >= Grafikanzahl Then Exit For
                     Case "4"
                         ListView5.Items.Add(objthing)
-                        l += 4
-                        If l >= TempImageSuite Then Exit For
+                        DateinameGrafik += 4
+                        If DateinameGrafik >= Grafikanzahl Then Exit For
                 End Select
             End If
-            tmpi += 1
+            Dateinummer += 1
         Next
         anzi = ListView5.Items.Count - 1
         Dim totalitems As Integer = ListView2.Items.Count - 1

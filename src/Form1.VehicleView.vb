@@ -21,8 +21,8 @@ Partial Public Class Form1
         Dim reader As System.Xml.XmlReader
         Dim DateinameGrafik As Integer
         Dim D As String
-        Dim count1 As Integer
-        Dim capacity As Integer
+        Dim Grafikanzahl As Integer
+        Dim Dateinummer As Integer
         Dim Enumerator As IEnumerator
 
         ' The folder comes from sub-item 2 and the file name from sub-item 1, with no separator
@@ -216,46 +216,46 @@ Partial Public Class Form1
         ' Number of sprite slots to step through. Example: Anir 2, Spir 32, AD 1, Tilt 1 gives
         ' 2*32/1*1-1 = 63. With AD 2 it gives 31. "/" yields a Double that is rounded when stored,
         ' so 1*5/2*1-1 = 1.5 becomes 2.
-        count1 = Anir.Text * Spir.Text / (AD.Text) * Tilt.Text - 1
-        capacity = 0
+        Grafikanzahl = Anir.Text * Spir.Text / (AD.Text) * Tilt.Text - 1
+        Dateinummer = 0
         DateinameGrafik = 0
 
-        ' capacity counts every file visited, and DateinameGrafik is the index of the next file to
+        ' Dateinummer counts every file visited, and DateinameGrafik is the index of the next file to
         ' keep. A file is listed only when the two are equal, so the step below sets the stride.
         ListView5.Items.Clear()
         Enumerator = IML.GetEnumerator
         Do While Enumerator IsNot Nothing AndAlso Enumerator.MoveNext
             D = Enumerator.Current
-            If capacity = DateinameGrafik Then
+            If Dateinummer = DateinameGrafik Then
 
                 ' The stride is 2 or 4 for Anir "2" or "4", and 1 or 3 for Anir "1" with Tilt "1"
                 ' or "3". Any other combination never lists a file, so DateinameGrafik stays 0 and
                 ' only the first file could match. Example: Anir "2" lists files 0, 2, 4, … until
-                ' the index reaches count1.
+                ' the index reaches Grafikanzahl.
                 Select Case Anir.Text
                     Case "1"
                         Select Case Tilt.Text
                             Case "1"
                                 ListView5.Items.Add(D)
                                 DateinameGrafik = DateinameGrafik + 1
-                                If DateinameGrafik >= count1 Then
+                                If DateinameGrafik >= Grafikanzahl Then
                                     Exit Do
                                 Else
-                                    ' Reaches the same label as falling through, so capacity still
+                                    ' Reaches the same label as falling through, so Dateinummer still
                                     ' advances.
                                     GoTo Springe
                                 End If
                             Case "3"
                                 ListView5.Items.Add(D)
                                 DateinameGrafik = DateinameGrafik + 3
-                                If DateinameGrafik >= count1 Then
+                                If DateinameGrafik >= Grafikanzahl Then
                                     Exit Do
                                 End If
                         End Select
                     Case "2"
                         ListView5.Items.Add(D)
                         DateinameGrafik = DateinameGrafik + 2
-                        If DateinameGrafik >= count1 Then
+                        If DateinameGrafik >= Grafikanzahl Then
                             Exit Do
                         Else
                             GoTo Springe
@@ -263,13 +263,13 @@ Partial Public Class Form1
                     Case "4"
                         ListView5.Items.Add(D)
                         DateinameGrafik = DateinameGrafik + 4
-                        If DateinameGrafik >= count1 Then
+                        If DateinameGrafik >= Grafikanzahl Then
                             Exit Do
                         End If
                 End Select
             End If
 ' Runs for every file, listed or not.
-Springe:    capacity = capacity + 1
+Springe:    Dateinummer = Dateinummer + 1
 
         Loop
         ' Index of the last listed sprite, or -1 when none was listed.
@@ -294,8 +294,8 @@ Springe:    capacity = capacity + 1
         Dim reader As System.Xml.XmlReader
         Dim DateinameGrafik As Integer
         Dim D As String
-        Dim count1 As Integer
-        Dim capacity As Integer
+        Dim Grafikanzahl As Integer
+        Dim Dateinummer As Integer
         Dim Enumerator As IEnumerator
 
         ' The folder text in sub-item 2 must end in "\", because no separator is added before the
@@ -479,8 +479,8 @@ Springe:    capacity = capacity + 1
         IML = System.IO.Directory.GetFiles(Grafikpfad)
         ' Example: Anir 2, Spir 32, AD 2, Tilt 1 gives 2*32/2*1-1 = 31. Non-integer results are
         ' rounded when stored.
-        count1 = Anir.Text * Spir.Text / (AD.Text) * Tilt.Text - 1
-        capacity = 0
+        Grafikanzahl = Anir.Text * Spir.Text / (AD.Text) * Tilt.Text - 1
+        Dateinummer = 0
         DateinameGrafik = 0
 
         ListView5.Items.Clear()
@@ -489,7 +489,7 @@ Springe:    capacity = capacity + 1
             D = Enumerator.Current
             ' A file is listed only when the running file count equals the next index to keep. The
             ' strides are 1, 2, 3 or 4, as in the click handler.
-            If capacity = DateinameGrafik Then
+            If Dateinummer = DateinameGrafik Then
 
                 Select Case Anir.Text
                     Case "1"
@@ -497,7 +497,7 @@ Springe:    capacity = capacity + 1
                             Case "1"
                                 ListView5.Items.Add(D)
                                 DateinameGrafik = DateinameGrafik + 1
-                                If DateinameGrafik >= count1 Then
+                                If DateinameGrafik >= Grafikanzahl Then
                                     Exit Do
                                 Else
                                     GoTo Springe
@@ -505,14 +505,14 @@ Springe:    capacity = capacity + 1
                             Case "3"
                                 ListView5.Items.Add(D)
                                 DateinameGrafik = DateinameGrafik + 3
-                                If DateinameGrafik >= count1 Then
+                                If DateinameGrafik >= Grafikanzahl Then
                                     Exit Do
                                 End If
                         End Select
                     Case "2"
                         ListView5.Items.Add(D)
                         DateinameGrafik = DateinameGrafik + 2
-                        If DateinameGrafik >= count1 Then
+                        If DateinameGrafik >= Grafikanzahl Then
                             Exit Do
                         Else
                             GoTo Springe
@@ -520,13 +520,13 @@ Springe:    capacity = capacity + 1
                     Case "4"
                         ListView5.Items.Add(D)
                         DateinameGrafik = DateinameGrafik + 4
-                        If DateinameGrafik >= count1 Then
+                        If DateinameGrafik >= Grafikanzahl Then
                             Exit Do
                         End If
                 End Select
             End If
 ' Runs for every file, listed or not.
-Springe:    capacity = capacity + 1
+Springe:    Dateinummer = Dateinummer + 1
 
         Loop
         ' The result is -1 when no sprite was listed.

@@ -6,25 +6,25 @@ Public Class Form3
         ' The extension is dropped so that the .xml and the image folder share one base path.
         Dim AltesObjekt As String = Label4.Text + Path.GetFileNameWithoutExtension(Label4.Text + Label5.Text)
         Dim NeuesObjekt As String = Label4.Text + TextBox1.Text
-        Dim AltePNGs As String = Application.StartupPath + "\Decoded\" + TextBox1.Text
+        Dim NeuePNGs As String = Application.StartupPath + "\Decoded\" + TextBox1.Text
 
 Rescan:
 
         Dim length, index As Integer
 
-        length = Len(AltePNGs)
+        length = Len(NeuePNGs)
 
         For index = 1 To length Step 1
 
-            If Mid$(AltePNGs, index, 1) = "\" Then
-                If Mid$(AltePNGs, index, 2) <> "\\" Then
-                    If Mid$(AltePNGs, index - 1, 2) <> "\\" Then
+            If Mid$(NeuePNGs, index, 1) = "\" Then
+                If Mid$(NeuePNGs, index, 2) <> "\\" Then
+                    If Mid$(NeuePNGs, index - 1, 2) <> "\\" Then
 
                         ' Every single backslash is doubled because the written path uses "\\" as
                         ' its separator. After each insert the length changes, so the scan
                         ' restarts; existing "\\" pairs are skipped. Example: "C:\App" becomes
                         ' "C:\\App".
-                        AltePNGs = Mid$(AltePNGs, 1, index) + "\" + Mid$(AltePNGs, index + 1)
+                        NeuePNGs = Mid$(NeuePNGs, 1, index) + "\" + Mid$(NeuePNGs, index + 1)
                         GoTo Rescan
 
                     End If
@@ -45,7 +45,7 @@ Rescan:
 
         Next FileName
 
-        Dim ID As String = "0"
+        Dim PNGNummer As String = "0"
         Dim a As Integer = 0
         Dim fs As New FileStream(AltesObjekt + ".xml", FileMode.Open)
         Dim fs2 As New FileStream(NeuesObjekt + ".xml", FileMode.Create)
@@ -85,20 +85,20 @@ Rescan:
                     sw.WriteLine(LiRe)
 
                 Case 1
-                    Select Case Len(ID)
+                    Select Case Len(PNGNummer)
 
                         Case 1
-                            sw.WriteLine("<pngfile>" + AltePNGs + "\\00" + ID + ".png</pngfile>")
-                            ' ID is a string, but + with a number adds numerically, so "0" becomes
-                            ' "1". It is padded to three digits, so 0 gives 000.png and 12 gives
-                            ' 012.png.
-                            ID = ID + 1
+                            sw.WriteLine("<pngfile>" + NeuePNGs + "\\00" + PNGNummer + ".png</pngfile>")
+                            ' PNGNummer is a string, but + with a number adds numerically, so "0"
+                            ' becomes "1". It is padded to three digits, so 0 gives 000.png and 12
+                            ' gives 012.png.
+                            PNGNummer = PNGNummer + 1
                         Case 2
-                            sw.WriteLine("<pngfile>" + AltePNGs + "\\0" + ID + ".png</pngfile>")
-                            ID = ID + 1
+                            sw.WriteLine("<pngfile>" + NeuePNGs + "\\0" + PNGNummer + ".png</pngfile>")
+                            PNGNummer = PNGNummer + 1
                         Case 3
-                            sw.WriteLine("<pngfile>" + AltePNGs + "\\" + ID + ".png</pngfile>")
-                            ID = ID + 1
+                            sw.WriteLine("<pngfile>" + NeuePNGs + "\\" + PNGNummer + ".png</pngfile>")
+                            PNGNummer = PNGNummer + 1
 
                     End Select
 
