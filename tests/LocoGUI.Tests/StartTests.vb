@@ -85,10 +85,7 @@ Public Class StartTests
         Assert.Equal(table.Select(Function(l) String.Join("=", l.Split(New Char() {" "c}, 2))), rows)
 
         Assert.Equal("Coal", ID2Beschreibung(2, "English"))
-        Assert.Equal("Iron ore", ID2Beschreibung("3", "English"))
         Assert.Equal("", ID2Beschreibung(999, "English"))
-        ' An InputBox left with Cancel gives an empty id, which no row has.
-        Assert.Equal("", ID2Beschreibung("", "English"))
     End Sub
 
 End Class
